@@ -75,9 +75,9 @@ Public Class UpdateChecker
           Match = ServerFileDate > System.IO.File.GetLastWriteTimeUtc(FilePath)
         End If
       End If
-      If Match = True Then
+      If Match = True AndAlso filename2 <> "BralaRel.Updater.exe" Then
         result = True
-        Exit For
+        _WebClient.DownloadFile(_UpdateURI & filename2, FilePath)
       End If
     Next
     If result = True Then

@@ -87,7 +87,7 @@ Public Class frmMain
 
         ''# Set app key and secret
         _FacebookService.IsDesktopApplication = True
-        _FacebookService.ApplicationKey = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.appkey)
+        _FacebookService.ApplicationKey = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.api_key)
         _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.secret)
 
         ''# Set Notifyicon
@@ -95,14 +95,14 @@ Public Class frmMain
         Me.NotifyIcon1.Text = "BralaRel Logging In..."
 
         ''# Reset old vars
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequestCount, "")
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequests, "")
         ' These per-run markers are cleared so the first check after start-up announces everything
         ' already pending. The two counts are set to "0" rather than "" because they are read back
         ' through CInt. The id markers and the friend list are only compared as text, so an empty
         ' value is fine.
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidPoke, "")
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidMessage, "")
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidShare, "")
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentPokeID, "")
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentMessageID, "")
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentShareID, "")
         Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.EventInviteCount, "0")
         Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.GroupInviteCount, "0")
 
@@ -133,7 +133,7 @@ Public Class frmMain
         _PopMessage.Notifications = New ArrayList
 
         ''# Set Notifications timer interval
-        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.LoginInterval)) * 1000 * 60
+        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotificationTime)) * 1000 * 60
 
     End Sub
 
@@ -151,7 +151,7 @@ Public Class frmMain
         LogInToFacebook()
 
         ''#Set Notifications timer interval
-        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.LoginInterval) * 1000 * 60)
+        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotificationTime) * 1000 * 60)
 
         ''#Start notifications tmr
         tmrNotify.Enabled = True
@@ -195,7 +195,7 @@ Public Class frmMain
                 oldLocation = item.ControlLocation
                 found = True
                 Select Case item.ControlType
-                    Case WelvoLia.FaceBook.NotificationTypes.FriendRequest
+                    Case WelvoLia.FaceBook.NotificationTypes.FriendInvite
                         shift = 80
                     Case Else
                         shift = 30
@@ -235,7 +235,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub NotifyIcon1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick
         If Not _User Is Nothing Then
-            ShowHome(frmHome.ControlTypeEnum.Notifications)
+            ShowHome(frmHome.ControlTypeEnum.Summary)
         End If
 
     End Sub
@@ -317,7 +317,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuMyFriends_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMyFriends.Click
-        ShowHome(frmHome.ControlTypeEnum.FriendsList)
+        ShowHome(frmHome.ControlTypeEnum.Friends)
     End Sub
 
     ''' <summary>
@@ -326,8 +326,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub mnuLogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogout.Click
         ''# Save the session
-        _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey)
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey))
+        _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret)
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret))
         If _User Is Nothing Then
             LogInToFacebook()
         Else
@@ -340,15 +340,15 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuRecentNotifications_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRecentNotifications.Click
-        ShowHome(frmHome.ControlTypeEnum.Notifications)
+        ShowHome(frmHome.ControlTypeEnum.Summary)
     End Sub
 
     Private Sub mnuMyRssFeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMyRssFeed.Click
-        ShowHome(frmHome.ControlTypeEnum.FacebookFeed)
+        ShowHome(frmHome.ControlTypeEnum.RssFeed)
     End Sub
 
     Private Sub mnuMyAlbums_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMyAlbums.Click
-        ShowHome(frmHome.ControlTypeEnum.PhotoAlbums)
+        ShowHome(frmHome.ControlTypeEnum.Photos)
 
     End Sub
 
@@ -378,8 +378,8 @@ Public Class frmMain
                     ''#Set Twitter Status
                     Try
 
-                        Dim tUserName As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterPass), "ENCRYPTION_KEY_PLACEHOLDER")
-                        Dim tPassword As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterUsername), "ENCRYPTION_KEY_PLACEHOLDER")
+                        Dim tUserName As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
+                        Dim tPassword As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
                         Dim tObj As New WelvoLia.Twitter.Twitter(tPassword, tUserName)
                         tObj.UpdateTwitterStatus(stat.UserStatus)
 
@@ -390,7 +390,7 @@ Public Class frmMain
             Catch ex As Exception
                 ' Any failure setting or reading the status is treated as missing permission, and
                 ' the status update permission is requested.
-                WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.StatusUpdate)
+                WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.Status)
             End Try
         End If
 
@@ -398,7 +398,7 @@ Public Class frmMain
 
 
     Private Sub mnuUploadPhotos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUploadPhotos.Click
-        ShowHome(frmHome.ControlTypeEnum.PhotoUpload)
+        ShowHome(frmHome.ControlTypeEnum.UploadPhotos)
     End Sub
 
 #End Region
@@ -417,7 +417,7 @@ Public Class frmMain
                 _User = _FacebookService.GetUserInfo
             End If
         Catch ex As Exception
-            WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.StatusUpdate)
+            WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.Status)
         End Try
 
     End Sub
@@ -462,7 +462,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub FetchNotificationsComplete()
         ''# Reset the notification timer
-        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.LoginInterval) * 1000 * 60)
+        tmrNotify.Interval = CInt(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotificationTime) * 1000 * 60)
 
         ''# Set the last checked time
         _HomeScreen.lblLastChecked.Text = "Last checked at: " + Now.ToShortTimeString
@@ -475,13 +475,13 @@ Public Class frmMain
             ' The setting must be exactly "True" to mute; any other text leaves sound on. When
             ' sound is on, PlayDefaultSound "True" picks the built-in sound, and otherwise the
             ' SoundFile path is played.
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.MuteSound) <> "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.DisableSounds) <> "True" Then
                 If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.PlayDefaultSound) = "True" Then
                     '' Play default sound
                     BralaRel.Controls.Sound.PlayDefaultWaveResource()
                 Else
                     '' Play custom sound
-                    BralaRel.Controls.Sound.PlayWaveFile(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.SoundFile))
+                    BralaRel.Controls.Sound.PlayWaveFile(Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotificationSound))
                 End If
             End If
 
@@ -551,7 +551,7 @@ Public Class frmMain
             newdata.NotifyContent = "There is an Update Available for BralaRel!"
             newdata.NotifyImage = My.Resources.download_48x48
             newdata.NotifyLinkText = "Click to Update"
-            newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.Updates
+            newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.ApplicationUpdate
             _PopMessage.Notifications.Add(newdata)
 
             If MessageBox.Show("A New Update is Available" + vbCrLf + _
@@ -587,9 +587,9 @@ Public Class frmMain
         If _FirstLogin Then
 
             ''# Added for converting general settings to specific options
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.StartWithNotifications) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.ShowSummaryOnStartup) = "True" Then
                 _FirstLogin = False
-                ShowHome(frmHome.ControlTypeEnum.Notifications)
+                ShowHome(frmHome.ControlTypeEnum.Summary)
             End If
 
         End If
@@ -608,18 +608,18 @@ Public Class frmMain
         End If
 
         Select Case ControlType
-            Case frmHome.ControlTypeEnum.Notifications
+            Case frmHome.ControlTypeEnum.Summary
                 _HomeScreen.SummaryControl = _SummaryControl
-                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Notifications)
+                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Summary)
 
             Case frmHome.ControlTypeEnum.Profile
                 _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Profile)
 
-            Case frmHome.ControlTypeEnum.FriendsList
-                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.FriendsList)
+            Case frmHome.ControlTypeEnum.Friends
+                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Friends)
 
-            Case frmHome.ControlTypeEnum.PhotoAlbums
-                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.PhotoAlbums)
+            Case frmHome.ControlTypeEnum.Photos
+                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Photos)
                 ' Any failure activating the extras form is ignored, so the chosen view is still
                 ' shown.
                 Try
@@ -628,8 +628,8 @@ Public Class frmMain
                 End Try
 
 
-            Case frmHome.ControlTypeEnum.PhotoUpload
-                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.PhotoUpload)
+            Case frmHome.ControlTypeEnum.UploadPhotos
+                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.UploadPhotos)
 
             Case frmHome.ControlTypeEnum.MyEvents
                 _HomeScreen.DoSelection(frmHome.ControlTypeEnum.MyEvents)
@@ -700,7 +700,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub LogInToFacebook_Async(ByVal worker As BackgroundWorker, ByVal e As DoWorkEventArgs)
 
-        If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn) <> "True" Then
+        If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn) <> "True" Then
             ''# Connect to Facebook
             Try
                 _FacebookService.ConnectToFacebook()
@@ -722,17 +722,17 @@ Public Class frmMain
                 Me.NotifyIcon1.Text = "BralaRel Logged In"
 
             Catch ex As Exception
-                _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey)
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey))
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn, "False")
+                _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret)
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret))
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "False")
 
                 Throw New Exception("Error Logging onto Facebook: " + ex.Message)
             End Try
 
         Else
             ''# Restore the saved session
-            _FacebookService.SessionKey = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.session)
-            _FacebookService.UserId = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.uid)
+            _FacebookService.SessionKey = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.SessionKey)
+            _FacebookService.UserId = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.UserID)
 
             Try
                 _FacebookService.GetLoggedInUser()
@@ -751,9 +751,9 @@ Public Class frmMain
                 Me.NotifyIcon1.Text = "BralaRel Logged In"
 
             Catch ex As Exception
-                _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey)
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey))
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn, "False")
+                _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret)
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret))
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "False")
 
                 Throw New Exception("Error Logging onto Facebook: " + ex.Message)
             End Try
@@ -778,13 +778,13 @@ Public Class frmMain
 
 
         ''#set logged in to false
-        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn, "False")
+        Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "False")
 
         ''# reset notifications
         ResetNotifications()
 
         ''# Set secret back to server defaults
-        _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.serverkey)
+        _FacebookService.Secret = Settings.FetchSetting(WelvoLia.Settings.SettingTypes.OriginalSecret)
 
         ''# Set user to nothing
         _User = Nothing
@@ -866,13 +866,13 @@ Public Class frmMain
     ''' </summary>
     Private Sub SaveFace()
         If Not _FacebookService.SessionExpires Then
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn, "True")
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.session, _FacebookService.SessionKey)
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.uid, _FacebookService.UserId)
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "True")
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.SessionKey, _FacebookService.SessionKey)
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.UserID, _FacebookService.UserId)
         Else
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.IsLoggedIn, "False")
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.session, "")
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.uid, "")
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "False")
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.SessionKey, "")
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.UserID, "")
         End If
     End Sub
 
@@ -927,7 +927,7 @@ Public Class frmMain
                             newdata.NotifyContent = "You have " + NewCount.ToString + " new Wall Post(s)"
                             newdata.NotifyImage = My.Resources.document2
                             newdata.NotifyLinkText = "View Wall Post"
-                            newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.NewWallPost
+                            newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.WallPost
                             _PopMessage.Notifications.Add(newdata)
 
                         End If
@@ -997,7 +997,7 @@ Public Class frmMain
                 newdata.NotifyContent = "You have " + Me._Notifications.EventInvites.Count.ToString + " new Event Invite(s)"
                 newdata.NotifyImage = My.Resources._date
                 newdata.NotifyLinkText = "View Invite"
-                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.EventInvites
+                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.EventInvite
                 _PopMessage.Notifications.Add(newdata)
 
 
@@ -1047,7 +1047,7 @@ Public Class frmMain
             Dim displayedUsers As New ArrayList
 
             ''# Populate displayed users
-            For Each usr As String In Settings.FetchSetting(WelvoLia.Settings.SettingTypes.FriendRequestCount).Split(","c)
+            For Each usr As String In Settings.FetchSetting(WelvoLia.Settings.SettingTypes.FriendRequests).Split(","c)
                 If usr <> "" Then
                     displayedUsers.Add(usr)
                 End If
@@ -1074,7 +1074,7 @@ Public Class frmMain
                     newdata.NotifyContent = requestorName + " wants to be your Friend!"
                     newdata.NotifyImage = requestoraPic
                     newdata.NotifyLinkText = "View Invite"
-                    newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.FriendRequest
+                    newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.FriendInvite
                     _PopMessage.Notifications.Add(newdata)
 
                     ''# Summary Control
@@ -1111,7 +1111,7 @@ Public Class frmMain
                 End If
                 newcount = newcount + usr
             Next
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequestCount, newcount)
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequests, newcount)
 
         Else
             ''# Update menu
@@ -1134,7 +1134,7 @@ Public Class frmMain
                 newdata.NotifyContent = "You have " + Me._Notifications.GroupInvites.Count.ToString + " new Group Invite(s)"
                 newdata.NotifyImage = My.Resources.agt_family
                 newdata.NotifyLinkText = "View Invite"
-                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.GroupInvites
+                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.GroupInvite
                 _PopMessage.Notifications.Add(newdata)
 
 
@@ -1180,7 +1180,7 @@ Public Class frmMain
 
             ''# Only change to menu and        
             ''# try to pop up if there is a NEW message
-            If _Notifications.MostRecentMessageId <> Settings.FetchSetting(WelvoLia.Settings.SettingTypes.fidMessage) Then
+            If _Notifications.MostRecentMessageId <> Settings.FetchSetting(WelvoLia.Settings.SettingTypes.MostRecentMessageID) Then
 
                 ''# Update menu
                 Me.mnuUnreadMessages.Text = "Unread Messages (" + Me._Notifications.UnreadMessageCount.ToString + ")"
@@ -1192,7 +1192,7 @@ Public Class frmMain
                 newdata.NotifyContent = "You have " + Me._Notifications.UnreadMessageCount.ToString + " new Unread Message(s)"
                 newdata.NotifyImage = My.Resources.inbox
                 newdata.NotifyLinkText = "View Messages"
-                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.Messages
+                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.UnreadMessage
                 _PopMessage.Notifications.Add(newdata)
 
                 ''# Summary Control
@@ -1222,7 +1222,7 @@ Public Class frmMain
                 UpdateHome()
 
                 ''# save most recent message id
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidMessage, _Notifications.MostRecentMessageId)
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentMessageID, _Notifications.MostRecentMessageId)
 
             End If
 
@@ -1240,7 +1240,7 @@ Public Class frmMain
         If _Notifications.UnreadPokeCount > 0 Then
             ''# Only change to menu and        
             ''# try to pop up if there is a NEW poke
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.fidPoke) <> _Notifications.MostRecentPokeId Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.MostRecentPokeID) <> _Notifications.MostRecentPokeId Then
 
                 ''# Update menu
                 Me.mnuUnreadPokes.Text = "Unread Pokes (" + Me._Notifications.UnreadPokeCount.ToString + ")"
@@ -1253,7 +1253,7 @@ Public Class frmMain
                 newdata.NotifyContent = "You have " + Me._Notifications.UnreadPokeCount.ToString + " new Unread Poke(s)"
                 newdata.NotifyImage = My.Resources.Poke1
                 newdata.NotifyLinkText = "View Pokes"
-                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.NewPoke
+                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.Poke
                 _PopMessage.Notifications.Add(newdata)
 
 
@@ -1281,7 +1281,7 @@ Public Class frmMain
                 _SummaryControl.Panel1.Controls.Add(newControl)
 
                 ''# save most recent poke id
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidPoke, _Notifications.MostRecentPokeId)
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentPokeID, _Notifications.MostRecentPokeId)
 
                 ''# update notifications screen
                 UpdateHome()
@@ -1301,7 +1301,7 @@ Public Class frmMain
 
             ''# Only change to menu and        
             ''# try to pop up if there is a NEW share
-            If _Notifications.MostRecentShareId <> Settings.FetchSetting(WelvoLia.Settings.SettingTypes.fidShare) Then
+            If _Notifications.MostRecentShareId <> Settings.FetchSetting(WelvoLia.Settings.SettingTypes.MostRecentShareID) Then
 
                 ''# Update menu
                 Me.mnuUnreadShares.Text = "Unread Shares (" + Me._Notifications.UnreadShareCount.ToString + ")"
@@ -1314,7 +1314,7 @@ Public Class frmMain
                 newdata.NotifyContent = "You have " + Me._Notifications.UnreadShareCount.ToString + " new Unread Share(s)"
                 newdata.NotifyImage = My.Resources.fileshare
                 newdata.NotifyLinkText = "View Shares"
-                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.NewShare
+                newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.UnreadShare
                 _PopMessage.Notifications.Add(newdata)
 
                 ''# Summary Control
@@ -1342,7 +1342,7 @@ Public Class frmMain
                 _SummaryControl.Panel1.Controls.Add(newControl)
 
                 ''# save most recent share id
-                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.fidShare, _Notifications.MostRecentShareId)
+                Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.MostRecentShareID, _Notifications.MostRecentShareId)
 
                 ''# update notifications screen
                 UpdateHome()
@@ -1412,7 +1412,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Messages
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.MsgFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyMessage) = "True" Then
                 GetUnreadMessagesNotifications()
             End If
 
@@ -1422,7 +1422,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Eventinvites
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.EventFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyEvent) = "True" Then
                 GetEventInvitesNotifications()
             End If
 
@@ -1432,7 +1432,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Friendinvites
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.FriendFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyFriend) = "True" Then
                 GetFriendRequestsNotifications()
             End If
 
@@ -1441,7 +1441,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Groupinvites
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.GroupFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyGroup) = "True" Then
                 GetGroupInvitesNotifications()
             End If
 
@@ -1450,7 +1450,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Shares
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.ShareFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyShare) = "True" Then
                 GetUnreadSharesNotifications()
             End If
 
@@ -1460,7 +1460,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Pokes
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.PokeFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyPoke) = "True" Then
                 GetUnreadPokesNotifications()
             End If
 
@@ -1469,7 +1469,7 @@ Public Class frmMain
             _HomeScreen.lblLastChecked.Refresh()
 
             ''#Get Wall Posts
-            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.WallPostFetchNotification) = "True" Then
+            If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.NotifyWallPosts) = "True" Then
                 GetWallPostNotifications()
             End If
 

@@ -12,6 +12,8 @@ Public Class FaceBook
         WallPost
         FeedItem
         OtherStuff
+        SpaceRequests
+        GameRequests
     End Enum
     Public Enum PermissionTypes
         Status

@@ -51,7 +51,7 @@ Public Class ctlEventNotification
     ''' </summary>
     Public Property ControlType() As BralaRel.WelvoLia.FaceBook.NotificationTypes Implements ISummaryControl.ControlType
         Get
-            Return WelvoLia.FaceBook.NotificationTypes.EventNotification
+            Return WelvoLia.FaceBook.NotificationTypes.EventInvite
         End Get
         Set(ByVal value As BralaRel.WelvoLia.FaceBook.NotificationTypes)
             Throw New Exception("Cannot set the Type of this Control")

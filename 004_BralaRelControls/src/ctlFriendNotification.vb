@@ -46,7 +46,7 @@ Public Class ctlFriendNotification
     ''' </summary>
     Public Property ControlType() As BralaRel.WelvoLia.FaceBook.NotificationTypes Implements ISummaryControl.ControlType
         Get
-            Return WelvoLia.FaceBook.NotificationTypes.FriendRequest
+            Return WelvoLia.FaceBook.NotificationTypes.FriendInvite
         End Get
         Set(ByVal value As BralaRel.WelvoLia.FaceBook.NotificationTypes)
             Throw New Exception("Cannot set the Type of this Control")

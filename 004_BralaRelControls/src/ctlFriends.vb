@@ -35,11 +35,11 @@ Public Class ctlFriends
     End Sub
 
     Private Sub mnuPoke_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPoke.Click
-        FaceBook.Poke(_User.UserId)
+        WelvoLia.FaceBook.Poke(_User.UserId)
     End Sub
 
     Private Sub mnuSendMessage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSendMessage.Click
-        FaceBook.SendMessage(_User.UserId, "", "")
+        WelvoLia.FaceBook.SendMessage(_User.UserId, "", "")
     End Sub
 
     Private Sub mnuViewPhotos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuViewPhotos.Click
@@ -49,7 +49,7 @@ Public Class ctlFriends
 
 
     Private Sub mnuViewProfileOnFacebook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewProfileOnFacebook.Click
-        FaceBook.ViewProfile(_User.UserId)
+        WelvoLia.FaceBook.ViewProfile(_User.UserId)
     End Sub
 
     Private Sub mnuViewProfileSummary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewProfileSummary.Click

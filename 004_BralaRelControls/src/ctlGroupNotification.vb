@@ -19,7 +19,7 @@ Public Class ctlGroupNotification
 
     Public Property ControlType As NotificationTypes Implements ISummaryControl.ControlType
         Get
-            Return NotificationTypes.GroupInvitation
+            Return NotificationTypes.GroupInvite
         End Get
         Set(ByVal value As NotificationTypes)
             ' The type is always GroupInvitation, so any attempt to set it throws.

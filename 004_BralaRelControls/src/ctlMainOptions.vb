@@ -11,40 +11,40 @@ Public Class ctlMainOptions
 
         ' A stored interval of zero or less is replaced with 5 before it is shown. This keeps the
         ' minutes box from loading a non-positive value.
-        If CInt(Settings.FetchSetting(Settings.SettingTypes.UpdateTime)) <= 0 Then
-            Call Settings.UpdateSetting(Settings.SettingTypes.UpdateTime, "5")
+        If CInt(Settings.FetchSetting(Settings.SettingTypes.NotificationTime)) <= 0 Then
+            Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, "5")
         End If
 
         lblVersion.Text = "Current Version: " & My.Application.Info.Version.ToString
 
-        Me.chkEventInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.EventNotifications)))
-        Me.chkFriendInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.FriendNotifications)))
-        Me.chkGroupInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.GroupNotifications)))
-        Me.chkUnreadMail.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.MeassageNotifications)))
-        Me.chkUnreadPokes.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.PokeNotifications)))
-        Me.chkUnreadShares.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.ShareNotifications)))
-        Me.chkWallPosts.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.WallPosts)))
+        Me.chkEventInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyEvent)))
+        Me.chkFriendInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyFriend)))
+        Me.chkGroupInvites.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyGroup)))
+        Me.chkUnreadMail.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyMessage)))
+        Me.chkUnreadPokes.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyPoke)))
+        Me.chkUnreadShares.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyShare)))
+        Me.chkWallPosts.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.NotifyWallPosts)))
 
         ' Assigning Checked raises CheckedChanged whenever the stored value differs from the
         ' designer default. That handler then sets the enabled state of the sound path controls.
         Me.chkPlayDefaultSound.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.PlayDefaultSound)))
         Me.chkDisableSounds.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.DisableSounds)))
-        Me.txtSoundPath.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.SoundPath))
+        Me.txtSoundPath.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.NotificationSound))
 
-        Me.intMinutes.Text = CInt(Settings.FetchSetting(Settings.SettingTypes.UpdateTime))
+        Me.intMinutes.Text = CInt(Settings.FetchSetting(Settings.SettingTypes.NotificationTime))
 
         ' As with the sound boxes, this assignment can fire the handler that enables the Twitter
         ' group.
-        Me.chkSyncTwitterStatusWithFacebook.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.FaceBookTwitterSync)))
+        Me.chkSyncTwitterStatusWithFacebook.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.SyncTwitterWithFacebook)))
         ' The stored credentials pass through Crypto with the same key used when saving below.
         ' Both sides must change together, or loading returns text that cannot be read back.
         Me.txtTwitterPassword.Text = Crypto.DecryptString128Bit(CStr(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword)), "<ENCRYPTION_KEY>")
         Me.txtTwitterUsername.Text = Crypto.DecryptString128Bit(CStr(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername)), "<ENCRYPTION_KEY>")
 
-        Me.chkAutoStart.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.StartOnStartup)))
-        Me.chkShowSummaryOnStartup.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.ShowLaunchForm)))
+        Me.chkAutoStart.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.AutoStartup)))
+        Me.chkShowSummaryOnStartup.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.ShowSummaryOnStartup)))
 
-        Me.txtRssFeed.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.RSSFeed))
+        Me.txtRssFeed.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.RSSURL))
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
@@ -58,33 +58,33 @@ Public Class ctlMainOptions
             Me.intMinutes.Text = 5
         End If
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.UpdateTime, CStr(Me.intMinutes.Text))
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, CStr(Me.intMinutes.Text))
         ' The registry entry is updated from the checkbox before StartOnStartup is saved further
         ' down.
         Call Me.CheckAutoStart()
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.EventNotifications, Me.chkEventInvites.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.FriendNotifications, Me.chkFriendInvites.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.GroupNotifications, Me.chkGroupInvites.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.MeassageNotifications, Me.chkUnreadMail.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.PokeNotifications, Me.chkUnreadPokes.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.ShareNotifications, Me.chkUnreadShares.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.WallPosts, Me.chkWallPosts.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyEvent, Me.chkEventInvites.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyFriend, Me.chkFriendInvites.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyGroup, Me.chkGroupInvites.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyMessage, Me.chkUnreadMail.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyPoke, Me.chkUnreadPokes.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyShare, Me.chkUnreadShares.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotifyWallPosts, Me.chkWallPosts.Checked.ToString)
 
         Call Settings.UpdateSetting(Settings.SettingTypes.PlayDefaultSound, Me.chkPlayDefaultSound.Checked.ToString)
         Call Settings.UpdateSetting(Settings.SettingTypes.DisableSounds, Me.chkDisableSounds.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.SoundPath, Me.txtSoundPath.Text.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.UpdateTime, Me.intMinutes.Text)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationSound, Me.txtSoundPath.Text.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, Me.intMinutes.Text)
 
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.FaceBookTwitterSync, Me.chkSyncTwitterStatusWithFacebook.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, Me.chkSyncTwitterStatusWithFacebook.Checked.ToString)
         Call Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit(Me.txtTwitterPassword.Text.ToString, "<ENCRYPTION_KEY>"))
         Call Settings.UpdateSetting(Settings.SettingTypes.TwitterUsername, Crypto.EncryptString128Bit(Me.txtTwitterUsername.Text.ToString, "<ENCRYPTION_KEY>"))
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.StartOnStartup, Me.chkAutoStart.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.ShowLaunchForm, Me.chkShowSummaryOnStartup.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.AutoStartup, Me.chkAutoStart.Checked.ToString)
+        Call Settings.UpdateSetting(Settings.SettingTypes.ShowSummaryOnStartup, Me.chkShowSummaryOnStartup.Checked.ToString)
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.RSSFeed, Me.txtRssFeed.Text)
+        Call Settings.UpdateSetting(Settings.SettingTypes.RSSURL, Me.txtRssFeed.Text)
 
         Me.btnOk.Enabled = True
 
@@ -162,6 +162,6 @@ Public Class ctlMainOptions
     End Sub
 
     Private Sub picIcon_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picIcon.Click
-        FaceBook.GoToLink("http://www.facebook.com/help.php?page=23")
+        WelvoLia.FaceBook.GoToLink("http://www.facebook.com/help.php?page=23")
     End Sub
 End Class

@@ -73,17 +73,17 @@ Public Class ctlMainRss
 
 
     Public Sub GoToFacebook()
-        FaceBook.GoToFacebook()
+        WelvoLia.FaceBook.GoToFacebook()
     End Sub
 
 
     Public Sub GoToMailBox()
-        FaceBook.GoToMailBox()
+        WelvoLia.FaceBook.GoToMailBox()
     End Sub
 
 
     Public Sub GoToRequests()
-        FaceBook.GoToRequests()
+        WelvoLia.FaceBook.GoToRequests()
     End Sub
 
 
@@ -110,7 +110,7 @@ Public Class ctlMainRss
             DirectCast(Me.ParentForm, frmHome).lblLastChecked.Text = "Checking for New Feeds"
             DirectCast(Me.ParentForm, frmHome).lblLastChecked.Refresh()
 
-            If Settings.FetchSetting(Settings.SettingTypes.RSS_URL).Trim = "" Then
+            If Settings.FetchSetting(Settings.SettingTypes.RSSURL).Trim = "" Then
                 ShowFeedMessage()
                 picLoader.Visible = False
             Else
@@ -145,7 +145,7 @@ Public Class ctlMainRss
         Dim blnFound As Boolean = False
         Dim RemovedLocation As Drawing.Point
         Dim RemovedControlHeight As Integer = 0
-        Dim NotificationType As FaceBook.NotificationTypes
+        Dim NotificationType As WelvoLia.FaceBook.NotificationTypes
 
         For Each ctl In Panel1.Controls
 
@@ -201,7 +201,7 @@ Public Class ctlMainRss
         ' Any fetch failure becomes Nothing, so exceptions never reach e.Error. RunWorkerCompleted
         ' shows Nothing as the not-defined control.
         Try
-            Return FacebookRSSCollection.Fetch(Settings.FetchSetting(Settings.SettingTypes.RSS_URL).Trim)
+            Return FacebookRSSCollection.Fetch(Settings.FetchSetting(Settings.SettingTypes.RSSURL).Trim)
         Catch ex As Exception
             Return Nothing
 

@@ -46,17 +46,17 @@ Public Class ctlMainSummary
 
 
     Public Sub GoToFacebook()
-        FaceBook.GoToFacebook()
+        WelvoLia.FaceBook.GoToFacebook()
     End Sub
 
 
     Public Sub GoToMailBox()
-        FaceBook.GoToMailBox()
+        WelvoLia.FaceBook.GoToMailBox()
     End Sub
 
 
     Public Sub GoToRequests()
-        FaceBook.GoToRequests()
+        WelvoLia.FaceBook.GoToRequests()
     End Sub
 
 

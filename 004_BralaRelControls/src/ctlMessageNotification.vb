@@ -19,7 +19,7 @@ Public Class ctlMessageNotification
 
     Public Property ControlType As NotificationTypes Implements ISummaryControl.ControlType
         Get
-            Return NotificationTypes.Message
+            Return NotificationTypes.UnreadMessage
         End Get
         Set(ByVal value As NotificationTypes)
             ' The type is always Message, so any attempt to set it throws.

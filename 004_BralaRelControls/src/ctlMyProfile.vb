@@ -106,7 +106,7 @@ Public Class ctlMyProfile
 
             ' If either stored credential is empty, no fetch is started and _Twitter stays
             ' Nothing.
-            If Settings.FetchSetting(Settings.SettingTypes.TwitterPassword) = "" Or Settings.FetchSetting(Settings.SettingTypes.TwitterLogin) = "" Then
+            If Settings.FetchSetting(Settings.SettingTypes.TwitterPassword) = "" Or Settings.FetchSetting(Settings.SettingTypes.TwitterUsername) = "" Then
                 lblTwitterStatus.Text = "Username or Password not defined. Go to options and enter your Twitter Login details"
                 Me.Cursor = Cursors.Default
             Else
@@ -272,8 +272,8 @@ Public Class ctlMyProfile
         ' after a fetch has built _Twitter.
         If _Twitter Is Nothing Then
 
-            Dim TwitterPassword As String = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "ENCRYPTION_KEY_PLACEHOLDER")
-            Dim TwitterUsername As String = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterLogin), "ENCRYPTION_KEY_PLACEHOLDER")
+            Dim TwitterPassword As String = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
+            Dim TwitterUsername As String = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
             _Twitter = New BralaRel.WelvoLia.Twitter.Twitter(TwitterUsername, TwitterPassword)
 
         End If
@@ -377,9 +377,9 @@ Public Class ctlMyProfile
     Private Sub chkSyncWithFacebook_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSyncWithFacebook.CheckedChanged
 
         If chkSyncWithFacebook.Checked Then
-            Settings.UpdateSetting(Settings.SettingTypes.AutoSynchronizeFacebook, "True")
+            Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, "True")
         Else
-            Settings.UpdateSetting(Settings.SettingTypes.AutoSynchronizeFacebook, "False")
+            Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, "False")
         End If
 
     End Sub
@@ -394,7 +394,7 @@ Public Class ctlMyProfile
         pnlTwitter.Visible = CBool(Settings.FetchSetting(Settings.SettingTypes.DisplayTwitterStatus))
         ' Setting Checked to True raises CheckedChanged, which writes the same value back to the
         ' settings.
-        chkSyncWithFacebook.Checked = CBool(Settings.FetchSetting(Settings.SettingTypes.AutoSynchronizeFacebook))
+        chkSyncWithFacebook.Checked = CBool(Settings.FetchSetting(Settings.SettingTypes.SyncTwitterWithFacebook))
 
     End Sub
 End Class

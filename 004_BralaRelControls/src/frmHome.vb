@@ -200,15 +200,15 @@ Public Class frmHome
                     _StatusText.Visible = False
                     lblStatus.Visible = True
                     ' The setting is stored as text and compared case-sensitively with "True".
-                    If WelvoLia.Settings.FetchSetting(Settings.SettingTypes.UseTwitter) = "True" Then
+                    If WelvoLia.Settings.FetchSetting(Settings.SettingTypes.SyncTwitterWithFacebook) = "True" Then
                         Try
                             Dim TwitterPassword As String
                             Dim TwitterUsername As String
                             ' This key must match the one used when these settings were saved. If
                             ' it doesn't, the credentials come out wrong and the catch below shows
                             ' the message.
-                            TwitterPassword = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "YOUR_ENCRYPTION_KEY")
-                            TwitterUsername = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "YOUR_ENCRYPTION_KEY")
+                            TwitterPassword = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
+                            TwitterUsername = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
                             Dim Twr As New Twitter.Twitter(TwitterUsername, TwitterPassword)
                             ' Posts the text as typed, not the re-read status. This runs only
                             ' after the Facebook update succeeded, and a failure here leaves that
@@ -222,7 +222,7 @@ Public Class frmHome
                 Catch ex As Exception
                     ' Any failure above, including the re-read, is handled as a missing status
                     ' permission. The editor then stays open.
-                    WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.StatusUpdate)
+                    WelvoLia.FaceBook.GetPermissions(WelvoLia.FaceBook.PermissionTypes.Status)
                 End Try
             ' Escape discards the edit without saving. The next link click reloads the editor text
             ' anyway.

@@ -41,19 +41,19 @@ Public Class frmNotifier
             RemoveHandler Me.lnkLink.LinkClicked, AddressOf UpdateBralarel
             RemoveHandler Me.lnkLink.LinkClicked, AddressOf GoToFeedItem
             Select Case value.NotificationType
-                Case NotificationTypes.FriendRequests
+                Case NotificationTypes.FriendInvite
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToRequests
                 Case NotificationTypes.SpaceRequests
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToRequests
                 Case NotificationTypes.GameRequests
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToRequests
-                Case NotificationTypes.NotifyFriendPoke
+                Case NotificationTypes.Poke
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToFacebook
-                Case NotificationTypes.NotifyNewMail
+                Case NotificationTypes.UnreadMessage
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToMailbox
-                Case NotificationTypes.NotifyOther
+                Case NotificationTypes.OtherStuff
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToRequests
-                Case NotificationTypes.Update
+                Case NotificationTypes.ApplicationUpdate
                     AddHandler Me.lnkLink.LinkClicked, AddressOf UpdateBralarel
                 Case NotificationTypes.FeedItem
                     AddHandler Me.lnkLink.LinkClicked, AddressOf GoToFeedItem

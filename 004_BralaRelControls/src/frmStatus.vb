@@ -85,7 +85,7 @@ Public Class frmStatus
                     'This plays around with the settings so we can remember what other settings were checked when we updated FB
                     If Me.txtStatus.Text <> _OriginalStatus Then
                         _StatusUpdated = True
-                        Settings.UpdateSetting(Settings.SettingTypes.SyncUpdatesWithFacebook, chkSyncWithFacebook.Checked.ToString)
+                        Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, chkSyncWithFacebook.Checked.ToString)
                         'Lets only update if there was anything changed.
                     Else
                         _StatusUpdated = False
@@ -130,6 +130,6 @@ Public Class frmStatus
     End Sub
 
     Private Sub frmStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.chkSyncWithFacebook.Checked = Settings.FetchSetting(Settings.SettingTypes.SyncUpdatesWithFacebook)
+        Me.chkSyncWithFacebook.Checked = Settings.FetchSetting(Settings.SettingTypes.SyncTwitterWithFacebook)
     End Sub
 End Class
