@@ -41,7 +41,7 @@ Public Class frmMain
     ''' </summary>
     Private _UpdateAvailable As Boolean
     ''' <summary>
-    ''' This is True until StartWithNotifications opens the home screen once. While it is True, each
+    ''' This is True until ShowSummaryOnStartup opens the home screen once. While it is True, each
     ''' login runs an immediate check.
     ''' </summary>
     Private _FirstLogin As Boolean
@@ -322,7 +322,7 @@ Public Class frmMain
 
     ''' <summary>
     ''' This one item both logs in and logs out, depending on whether a user is set. Either way, the
-    ''' secret is first reset to serverkey in the service and in the settings.
+    ''' secret is first reset to OriginalSecret in the service and in the settings.
     ''' </summary>
     Private Sub mnuLogOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLogout.Click
         ''# Save the session
@@ -474,7 +474,7 @@ Public Class frmMain
 
             ' The setting must be exactly "True" to mute; any other text leaves sound on. When
             ' sound is on, PlayDefaultSound "True" picks the built-in sound, and otherwise the
-            ' SoundFile path is played.
+            ' NotificationSound path is played.
             If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.DisableSounds) <> "True" Then
                 If Settings.FetchSetting(WelvoLia.Settings.SettingTypes.PlayDefaultSound) = "True" Then
                     '' Play default sound
@@ -577,7 +577,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' _FirstLogin is cleared only when StartWithNotifications is "True". With that setting off it
+    ''' _FirstLogin is cleared only when ShowSummaryOnStartup is "True". With that setting off it
     ''' stays True, and each login runs an immediate check.
     ''' </summary>
     Private Sub UpdateHome()
@@ -693,9 +693,9 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' When IsLoggedIn is "True", the saved session key and uid are restored and checked with
+    ''' When KeepLoggedIn is "True", the saved session key and UserID are restored and checked with
     ''' GetLoggedInUser. Otherwise a fresh connection is made. If either path fails, the secret goes
-    ''' back to serverkey and IsLoggedIn is set to "False", so the next attempt takes the
+    ''' back to OriginalSecret and KeepLoggedIn is set to "False", so the next attempt takes the
     ''' fresh-connect route. The error is then rethrown with only its message.
     ''' </summary>
     Private Sub LogInToFacebook_Async(ByVal worker As BackgroundWorker, ByVal e As DoWorkEventArgs)
@@ -1054,7 +1054,7 @@ Public Class frmMain
             Next
 
             ' Friend requests are tracked per requestor id rather than by count. Each id is
-            ' announced once and then remembered in the FriendRequestCount setting.
+            ' announced once and then remembered in the FriendRequests setting.
             For Each requestor As String In _Notifications.FriendRequests
                 ''# check for each new user 
                 If Not displayedUsers.Contains(requestor) Then

@@ -59,7 +59,7 @@ Public Class ctlMainOptions
         End If
 
         Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, CStr(Me.intMinutes.Text))
-        ' The registry entry is updated from the checkbox before StartOnStartup is saved further
+        ' The registry entry is updated from the checkbox before AutoStartup is saved further
         ' down.
         Call Me.CheckAutoStart()
 

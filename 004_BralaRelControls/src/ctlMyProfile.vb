@@ -203,7 +203,7 @@ Public Class ctlMyProfile
         lblStatus.Text = NewStatus
 
         ' Mirroring happens only while the checkbox is ticked. Its state is loaded from
-        ' AutoSynchronizeFacebook on Load.
+        ' SyncTwitterWithFacebook on Load.
         If chkSyncWithFacebook.Checked Then
             UpdateTwitterStatus(NewStatus)
         End If
