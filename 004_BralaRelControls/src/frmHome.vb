@@ -209,7 +209,7 @@ Public Class frmHome
                             ' the message.
                             TwitterPassword = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
                             TwitterUsername = WelvoLia.Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
-                            Dim Twr As New Twitter.Twitter(TwitterUsername, TwitterPassword)
+                            Dim Twr As New WelvoLia.Twitter.Twitter(TwitterUsername, TwitterPassword)
                             ' Posts the text as typed, not the re-read status. This runs only
                             ' after the Facebook update succeeded, and a failure here leaves that
                             ' update in place.
