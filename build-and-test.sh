@@ -4,4 +4,6 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/Tests.vbproj -nologo -v q
 mkdir -p /etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run
-MONO_IOMAP=all xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Tests.dll -noshadow -parallel none
+# The runner sits beside the tests, so Application.StartupPath is the tests' own program folder.
+cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* tests/bin/
+MONO_IOMAP=all xvfb-run -a mono tests/bin/xunit.console.exe tests/bin/Tests.dll -noshadow -parallel none
