@@ -77,11 +77,13 @@ Module TestData
                                                    Do
                                                        Dim Context As Net.HttpListenerContext = Listener.GetContext()
                                                        Dim Body As String = Nothing
+                                                       Context.Response.KeepAlive = False
                                                        SyncLock Requested
                                                            Requested.Add(Context.Request.Url.AbsolutePath)
                                                        End SyncLock
                                                        If Files.TryGetValue(Context.Request.Url.AbsolutePath, Body) Then
                                                            Dim Bytes() As Byte = Text.Encoding.UTF8.GetBytes(Body)
+                                                           Context.Response.ContentLength64 = Bytes.Length
                                                            Context.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
                                                        Else
                                                            Context.Response.StatusCode = 404

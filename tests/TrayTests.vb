@@ -47,7 +47,7 @@ Public Class TrayTests
         Return Summary(Main).Panel1.Controls.Cast(Of ISummaryControl)().ToList()
     End Function
 
-    Private Shared Sub CheckAgain(ByVal Main As frmMain)
+    Friend Shared Sub CheckAgain(ByVal Main As frmMain)
         Invoke(PopUps(Main), "picClose_Click", Nothing, EventArgs.Empty)
         Main.mnuCheckAll.PerformClick()
         WaitForCheck(Main)

@@ -25,6 +25,7 @@ Public Class UpdateChecker
     Dim doc As XmlDocument = New XmlDocument()
 
     doc.Load(stream)
+    response.Close()
 
     Dim nodes As XmlNodeList = doc.SelectNodes("update/name")
     Dim filename2 As String = ""

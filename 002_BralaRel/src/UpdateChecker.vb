@@ -21,6 +21,7 @@ Public Class UpdateChecker
 
         Dim doc As New XmlDocument
         doc.Load(strm)
+        resp.Close()
 
         Dim selected_nodes As XmlNodeList = doc.SelectNodes("update/name")
 

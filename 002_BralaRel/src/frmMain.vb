@@ -643,6 +643,9 @@ Public Class frmMain
             Case frmHome.ControlTypeEnum.Options
                 _HomeScreen.DoSelection(frmHome.ControlTypeEnum.Options)
 
+            Case frmHome.ControlTypeEnum.RssFeed
+                _HomeScreen.DoSelection(frmHome.ControlTypeEnum.RssFeed)
+
         End Select
         Me._HomeScreen.StartPosition = FormStartPosition.Manual
         ' The window is placed at the bottom-right of the primary working area, 1 pixel in. For

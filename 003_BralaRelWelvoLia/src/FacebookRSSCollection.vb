@@ -15,6 +15,7 @@ Public Class FacebookRSSCollection
         Dim PageRESP As System.Net.HttpWebResponse = PageREQ.GetResponse()
         Dim SR As System.IO.StreamReader = New System.IO.StreamReader(PageRESP.GetResponseStream)
         Yah2 = SR.ReadToEnd
+        PageRESP.Close()
         Dim xmldoc As New XmlDocument
         xmldoc.XmlResolver = Nothing
         Try
