@@ -49,7 +49,7 @@ Public Class HomeTests
         PumpUntil(Function() Photos.lstAlbums.Enabled AndAlso Captions().Contains("The cake"))
         Assert.Equal({"The cake", "Everyone"}, Captions())
 
-        ' A photo opens large; the extras window swaps to events, then closes.
+        ' A photo opens large; the extras window swaps to events and to a profile, then closes.
         Dim Large As Form = Nothing
         OnForm(Function(Shown) TypeOf Shown Is frmLargePhoto, Sub(Shown)
                                                                    Large = Shown
@@ -59,6 +59,9 @@ Public Class HomeTests
         Assert.NotNull(Large)
         Main.mnuMyEvents.PerformClick()
         PumpUntil(Function() TypeOf Extras(Main).Panel1.Controls(0) Is ctlMainEvents)
+        Home(Main).GetProfile("100003")
+        PumpUntil(Function() TypeOf Extras(Main).Panel1.Controls(0) Is ctlMainProfile)
+        Assert.Equal("Ben Hall", CType(Extras(Main).Panel1.Controls(0), ctlMainProfile).fbProfile.User.Name)
         Extras(Main).Close()
         Assert.False(Home(Main)._ExtrasShowing)
     End Sub
