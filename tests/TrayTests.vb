@@ -206,7 +206,7 @@ Public Class TrayTests
     Public Sub DeletingASummaryRowMovesTheRowsBelowUpByItsSlot()
         Reset()
         Dim Main As frmMain = Start()
-        For Each Kind In {WelvoLia.FaceBook.NotificationTypes.FriendInvite, WelvoLia.FaceBook.NotificationTypes.UnreadMessage}
+        For Each Kind In {WelvoLia.FaceBook.NotificationTypes.FriendInvite, WelvoLia.FaceBook.NotificationTypes.UnreadMessage, WelvoLia.FaceBook.NotificationTypes.UnreadShare}
             Dim Removed As ISummaryControl = Rows(Main).First(Function(Row) Row.ControlType = Kind)
             Dim Below = Rows(Main).Where(Function(Row) Row.ControlLocation.Y > Removed.ControlLocation.Y).ToDictionary(Function(Row) Row, Function(Row) Row.ControlLocation.Y)
             Dim Above = Rows(Main).Where(Function(Row) Row.ControlLocation.Y < Removed.ControlLocation.Y).ToDictionary(Function(Row) Row, Function(Row) Row.ControlLocation.Y)
