@@ -4,12 +4,6 @@ Imports BralaRel
 ''' The home screen's views, each opened from the tray menu as the program joins them.
 ''' </summary>
 Public Class HomeTests
-    Private Shared Function Account() As XmlDocument
-        Dim Doc As New XmlDocument
-        Doc.Load(Path.Combine(Folder, "Account.xml"))
-        Return Doc
-    End Function
-
     Private Shared Function MyStatus() As String
         Return Account().SelectSingleNode("//User[@Id='100001']/Status").InnerText
     End Function
@@ -199,14 +193,7 @@ Public Class HomeTests
         ' The tray reads the interval after its next check, and the Twitter login with its key.
         TrayTests.CheckAgain(Main)
         Assert.Equal(7 * 60000, Main.tmrNotify.Interval)
-        OnForm(Function(Shown) TypeOf Shown Is frmStatus,
-               Sub(Dialog)
-                   Dim Status As frmStatus = CType(Dialog, frmStatus)
-                   Status.txtStatus.Text = "synced"
-                   Invoke(Status, "txtStatus_KeyPress", Status.txtStatus, New KeyPressEventArgs(Chr(13)))
-                   Status.Close()
-               End Sub)
-        Main.mnuUpdateStatus.PerformClick()
+        TrayTests.SetStatusFromTray(Main, "synced")
         Assert.Equal("synced", New WelvoLia.Twitter.Twitter("sam", "secret").GetTwitterStatus().Status)
     End Sub
 

@@ -64,16 +64,19 @@ Module TestData
     End Sub
 
     Public ReadOnly Requested As New List(Of String)
+    Private Served As New Dictionary(Of String, String)
+    Private Listener As Net.HttpListener
 
     ''' <summary>
-    ''' Serves Files (path to content) at http://localhost:8642/ until disposed; Requested lists the paths asked for.
+    ''' Serves Files (path to content) at http://localhost:8642/ until disposed; Requested lists the
+    ''' paths asked for. One listener serves the whole run, so the port is never bound twice.
     ''' </summary>
     Public Function Serve(ByVal Files As Dictionary(Of String, String)) As IDisposable
-        Dim Listener As New Net.HttpListener
-        Listener.Prefixes.Add("http://localhost:8642/")
-        Listener.Start()
-        Dim Worker As New Threading.Thread(Sub()
-                                               Try
+        If Listener Is Nothing Then
+            Listener = New Net.HttpListener
+            Listener.Prefixes.Add("http://localhost:8642/")
+            Listener.Start()
+            Dim Worker As New Threading.Thread(Sub()
                                                    Do
                                                        Dim Context As Net.HttpListenerContext = Listener.GetContext()
                                                        Dim Body As String = Nothing
@@ -81,7 +84,7 @@ Module TestData
                                                        SyncLock Requested
                                                            Requested.Add(Context.Request.Url.AbsolutePath)
                                                        End SyncLock
-                                                       If Files.TryGetValue(Context.Request.Url.AbsolutePath, Body) Then
+                                                       If Served.TryGetValue(Context.Request.Url.AbsolutePath, Body) Then
                                                            Dim Bytes() As Byte = Text.Encoding.UTF8.GetBytes(Body)
                                                            Context.Response.ContentLength64 = Bytes.Length
                                                            Context.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
@@ -90,11 +93,25 @@ Module TestData
                                                        End If
                                                        Context.Response.Close()
                                                    Loop
-                                               Catch ex As Exception
-                                               End Try
-                                           End Sub) With {.IsBackground = True}
-        Worker.Start()
-        Return Listener
+                                               End Sub) With {.IsBackground = True}
+            Worker.Start()
+        End If
+        Served = Files
+        Return New Serving
+    End Function
+
+    Private Class Serving
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Served = New Dictionary(Of String, String)
+        End Sub
+    End Class
+
+    Public Function Account() As XmlDocument
+        Dim Doc As New XmlDocument
+        Doc.Load(Path.Combine(Folder, "Account.xml"))
+        Return Doc
     End Function
 
     Public Function Setting(ByVal Name As Settings.SettingTypes) As String

@@ -5,12 +5,6 @@ Imports BralaRel
 ''' notifier, the summary list, the status dialog, updates and quitting.
 ''' </summary>
 Public Class TrayTests
-    Private Shared Function Account() As XmlDocument
-        Dim Doc As New XmlDocument
-        Doc.Load(Path.Combine(Folder, "Account.xml"))
-        Return Doc
-    End Function
-
     Private Shared Sub EditAccount(ByVal Edit As Action(Of XmlElement))
         Dim Doc As XmlDocument = Account()
         Edit(Doc.DocumentElement)
@@ -51,6 +45,21 @@ Public Class TrayTests
         Invoke(PopUps(Main), "picClose_Click", Nothing, EventArgs.Empty)
         Main.mnuCheckAll.PerformClick()
         WaitForCheck(Main)
+    End Sub
+
+    ''' <summary>
+    ''' Types Text into the tray's status dialog and saves it with Enter.
+    ''' </summary>
+    Friend Shared Sub SetStatusFromTray(ByVal Main As frmMain, ByVal Text As String)
+        OnForm(Function(Shown) TypeOf Shown Is frmStatus,
+               Sub(Dialog)
+                   Dim Status As frmStatus = CType(Dialog, frmStatus)
+                   Invoke(Status, "lnkEdit_LinkClicked", Nothing, Nothing)
+                   Status.txtStatus.Text = Text
+                   Invoke(Status, "txtStatus_KeyPress", Status.txtStatus, New KeyPressEventArgs(Chr(13)))
+                   Status.Close()
+               End Sub)
+        Main.mnuUpdateStatus.PerformClick()
     End Sub
 
     <Fact>
@@ -228,16 +237,7 @@ Public Class TrayTests
         Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, "True")
         Settings.UpdateSetting(Settings.SettingTypes.TwitterUsername, Crypto.EncryptString128Bit("sam", "<ENCRYPTION_KEY>"))
         Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit("secret", "<ENCRYPTION_KEY>"))
-        Dim Main As frmMain = Start()
-        OnForm(Function(Shown) TypeOf Shown Is frmStatus,
-               Sub(Dialog)
-                   Dim Status As frmStatus = CType(Dialog, frmStatus)
-                   Invoke(Status, "lnkEdit_LinkClicked", Nothing, Nothing)
-                   Status.txtStatus.Text = "off to the coast"
-                   Invoke(Status, "txtStatus_KeyPress", Status.txtStatus, New KeyPressEventArgs(Chr(13)))
-                   Status.Close()
-               End Sub)
-        Main.mnuUpdateStatus.PerformClick()
+        SetStatusFromTray(Start(), "off to the coast")
         Assert.Equal("off to the coast", Account().SelectSingleNode("//User[@Id='100001']/Status").InnerText)
         Dim Twitter As New WelvoLia.Twitter.Twitter("sam", "secret")
         Assert.Equal("off to the coast", Twitter.GetTwitterStatus().Status)

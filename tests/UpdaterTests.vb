@@ -41,12 +41,14 @@ Public Class UpdaterTests
         Try
             Assert.Equal("fetched ReleaseNotes.txt", File.ReadAllText(Path.Combine(Program, "ReleaseNotes.txt")))
             ' BralaRel runs again: it signs in and keeps its session in its own settings file.
-            Dim Signed = Function() File.ReadAllText(Path.Combine(Program, "BralaRel.dat")).Contains("<KeepLoggedIn>True</KeepLoggedIn>")
+            ' The file is read once a round, since the program may be rewriting it at any moment.
+            Dim Signed As Boolean
             Dim Deadline As Date = Now.AddSeconds(60)
-            Do Until Signed() OrElse Now > Deadline
+            Do Until Signed OrElse Now > Deadline
                 Threading.Thread.Sleep(200)
+                Signed = File.ReadAllText(Path.Combine(Program, "BralaRel.dat")).Contains("<KeepLoggedIn>True</KeepLoggedIn>")
             Loop
-            Assert.True(Signed())
+            Assert.True(Signed)
         Finally
             Process.Start("pkill", "-f " & Path.Combine(Program, "BralaRel.exe")).WaitForExit()
         End Try
