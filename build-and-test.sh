@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/Tests.vbproj -nologo -v q
+# Build servers left idle exit later, and one that exits while the updater lists processes stops it.
+dotnet build-server shutdown >/dev/null
 mkdir -p /etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run
 # Without a sound card Mono's SoundPlayer never finishes and keeps a pool thread busy per sound.
 [ -e /dev/snd ] || [ -e /etc/asound.conf ] || printf 'pcm.!default { type null }\n' > /etc/asound.conf

@@ -269,9 +269,18 @@ Public Class TrayTests
     <Fact>
     Public Sub QuitClosesTheProgram()
         Reset()
-        Dim Main As frmMain = Start()
-        Main.mnuQuit.PerformClick()
-        Assert.True(Main.IsDisposed)
+        ' Started as the program starts; a timer quits once signed in, and fails the test at the deadline.
+        Dim App = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("BralaRel.My.MyApplication"), True), ApplicationServices.WindowsFormsApplicationBase)
+        Dim Deadline As Date = Now.AddSeconds(20), Quit As New Timer With {.Interval = 100, .Enabled = True}, Main As frmMain = Nothing
+        AddHandler Quit.Tick, Sub()
+                                  If Now > Deadline Then Quit.Stop() : Throw New TimeoutException("Run did not return after Quit")
+                                  Dim Shown = CType(Field(App, "MainForm"), frmMain)
+                                  If Main IsNot Nothing OrElse Shown Is Nothing OrElse Shown.bgwNotifications.IsBusy OrElse Home(Shown) Is Nothing OrElse Not Home(Shown).lblLastChecked.Text.StartsWith("Last checked") Then Return
+                                  Main = Shown
+                                  Main.mnuQuit.PerformClick()
+                              End Sub
+        App.Run(New String() {})
+        Quit.Dispose()
         Assert.False(Main.NotifyIcon1.Visible)
     End Sub
 End Class

@@ -249,6 +249,7 @@ Partial Class frmMain
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "frmMain"
+        Me.ShowInTaskbar = False
         Me.cmnuMain.ResumeLayout(False)
         Me.ResumeLayout(False)
 
