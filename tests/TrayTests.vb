@@ -22,8 +22,12 @@ Public Class TrayTests
     End Function
 
     Private Shared Sub WaitForCheck(ByVal Main As frmMain)
-        PumpUntil(Function() Not Main.bgwNotifications.IsBusy AndAlso Home(Main).lblLastChecked.Text.StartsWith("Last checked"))
+        PumpUntil(Function() Checked(Main))
     End Sub
+
+    Private Shared Function Checked(ByVal Main As frmMain) As Boolean
+        Return Not Main.bgwNotifications.IsBusy AndAlso Home(Main) IsNot Nothing AndAlso Home(Main).lblLastChecked.Text.StartsWith("Last checked")
+    End Function
 
     Friend Shared Function Home(ByVal Main As frmMain) As frmHome
         Return CType(Field(Main, "_HomeScreen"), frmHome)
@@ -275,7 +279,7 @@ Public Class TrayTests
         AddHandler Quit.Tick, Sub()
                                   If Now > Deadline Then Quit.Stop() : Throw New TimeoutException("Run did not return after Quit")
                                   Dim Shown = CType(Field(App, "MainForm"), frmMain)
-                                  If Main IsNot Nothing OrElse Shown Is Nothing OrElse Shown.bgwNotifications.IsBusy OrElse Home(Shown) Is Nothing OrElse Not Home(Shown).lblLastChecked.Text.StartsWith("Last checked") Then Return
+                                  If Main IsNot Nothing OrElse Shown Is Nothing OrElse Not Checked(Shown) Then Return
                                   Main = Shown
                                   Main.mnuQuit.PerformClick()
                               End Sub
