@@ -22,6 +22,21 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub BothCheck1sReadTheManifestTheyFetchedIntoTheProgramFolder()
+        ' The working folder is not the program folder, which holds a stale manifest listing nothing.
+        Dim Stale As String = Path.Combine(Folder, "ServerManifest.xml")
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Using Server = Serve(New Dictionary(Of String, String) From {{"/update/ServerManifest.xml", "<update><name file=""x""><filename>Missing.txt</filename><fileversion></fileversion><date>2001-01-01</date><time>00:00:00</time></name></update>"}})
+            For Each Check1 As Func(Of Boolean) In New Func(Of Boolean)() {AddressOf UpdateChecker.Check1, AddressOf BralaRel.Updater.UpdateChecker.Check1}
+                File.WriteAllText(Stale, "<update/>")
+                Assert.True(Check1())
+            Next
+        End Using
+        Directory.SetCurrentDirectory(Folder)
+        File.Delete(Stale)
+    End Sub
+
+    <Fact>
     Public Sub TheUpdaterFetchesTheNewerFileAndStartsTheProgramAgain()
         Reset()
         Dim Program As String = Path.Combine(Path.GetTempPath(), "BralaRelUpdate")

@@ -24,8 +24,11 @@ Public Class UpdateChecker
     Dim stream As Stream = response.GetResponseStream()
     Dim doc As XmlDocument = New XmlDocument()
 
-    doc.Load(stream)
-    response.Close()
+    Try
+      doc.Load(stream)
+    Finally
+      response.Close()
+    End Try
 
     Dim nodes As XmlNodeList = doc.SelectNodes("update/name")
     Dim filename2 As String = ""
@@ -97,7 +100,7 @@ Public Class UpdateChecker
 
       'Don't use the local cache to check for updates.
       _WebClient.CachePolicy = New RequestCachePolicy(RequestCacheLevel.NoCacheNoStore)
-      _WebClient.DownloadFile(_UpdateURI & _ManifestFile, _ManifestFile)
+      _WebClient.DownloadFile(_UpdateURI & _ManifestFile, StartupPath & "\" & _ManifestFile)
 
     Catch ex As Exception
       System.Windows.Forms.MessageBox.Show(ex.ToString)

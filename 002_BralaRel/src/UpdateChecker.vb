@@ -20,8 +20,11 @@ Public Class UpdateChecker
         Dim strm As Stream = resp.GetResponseStream
 
         Dim doc As New XmlDocument
-        doc.Load(strm)
-        resp.Close()
+        Try
+            doc.Load(strm)
+        Finally
+            resp.Close()
+        End Try
 
         Dim selected_nodes As XmlNodeList = doc.SelectNodes("update/name")
 
@@ -83,7 +86,7 @@ Public Class UpdateChecker
 
                 If name = "BralaRel.Updater.exe" Then
                     _WebClient.CachePolicy = New System.Net.Cache.RequestCachePolicy(System.Net.Cache.RequestCacheLevel.NoCacheNoStore)
-                    _WebClient.DownloadFile(_UpdateURI & name, name)
+                    _WebClient.DownloadFile(_UpdateURI & name, exe_filename)
                 Else
                     replace = True
                 End If
@@ -106,7 +109,7 @@ Public Class UpdateChecker
             _UpdateURI = My.Settings.UpdateURI
             _ManifestFile = "ServerManifest.xml"
             _WebClient.CachePolicy = New System.Net.Cache.RequestCachePolicy(System.Net.Cache.RequestCacheLevel.NoCacheNoStore)
-            _WebClient.DownloadFile(New Uri(_UpdateURI + _ManifestFile), _ManifestFile)
+            _WebClient.DownloadFile(New Uri(_UpdateURI + _ManifestFile), Application.StartupPath + "\" + _ManifestFile)
         Catch ex As Exception
             Exit Function
         End Try
@@ -149,7 +152,7 @@ Public Class UpdateChecker
 
                     If filename = "BralaRel.Updater.exe" Then
                         _WebClient.CachePolicy = New System.Net.Cache.RequestCachePolicy(System.Net.Cache.RequestCacheLevel.NoCacheNoStore)
-                        _WebClient.DownloadFile(_UpdateURI + filename, filename)
+                        _WebClient.DownloadFile(_UpdateURI + filename, exe_filename)
                     Else
                         replace = True
                     End If
