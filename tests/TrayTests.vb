@@ -149,6 +149,24 @@ Public Class TrayTests
     End Sub
 
     <Fact>
+    Public Sub AFirstCheckThatFetchesNothingStillEndsAsChecked()
+        Reset()
+        Dim Main As frmMain = Start()
+        ' Back to nothing fetched yet, and the next fetch fails: the session is no longer open.
+        GetType(frmMain).GetField("_Notifications", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Main, Nothing)
+        EditAccount(Sub(Root) Root("Session").SetAttribute("Key", "closed"))
+        Dim Thrown As Exception = Nothing
+        Dim Catch1 As Threading.ThreadExceptionEventHandler = Sub(Sender, E) Thrown = E.Exception
+        AddHandler Application.ThreadException, Catch1
+        Try
+            CheckAgain(Main)
+        Finally
+            RemoveHandler Application.ThreadException, Catch1
+        End Try
+        Assert.Null(Thrown)
+    End Sub
+
+    <Fact>
     Public Sub AnnouncementRules()
         Reset()
         Settings.UpdateSetting(Settings.SettingTypes.NotifyPoke, "False")

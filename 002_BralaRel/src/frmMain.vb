@@ -714,7 +714,8 @@ Public Class frmMain
                 ''# User Info
                 _User = _FacebookService.GetUserInfo()
 
-                ''# Create New HomeScreen
+                ''# Create New HomeScreen, closing the one of the last session
+                If _HomeScreen IsNot Nothing Then _HomeScreen.Dispose() : _HomeScreenShowing = False
                 _HomeScreen = New frmHome(_FacebookService)
                 _SummaryControl = New ctlMainSummary
                 _SummaryControl.Dock = DockStyle.Fill
@@ -744,7 +745,8 @@ Public Class frmMain
                 ''# User Info
                 _User = _FacebookService.GetUserInfo()
 
-                ''# Create New HomeScreen
+                ''# Create New HomeScreen, closing the one of the last session
+                If _HomeScreen IsNot Nothing Then _HomeScreen.Dispose() : _HomeScreenShowing = False
                 _HomeScreen = New frmHome(_FacebookService)
                 _SummaryControl = New ctlMainSummary
                 _SummaryControl.Dock = DockStyle.Fill
@@ -1400,9 +1402,9 @@ Public Class frmMain
         ''#Disbale loader
         _SummaryControl.picLoader.Visible = False
 
-        ' Errors and cancellation skip the category checks, but the home screen update and the
-        ' timer reset below still run.
-        If (e.Error IsNot Nothing) Then
+        ' Errors, cancellation and a first check that fetched no notifications skip the category
+        ' checks, but the home screen update and the timer reset below still run.
+        If (e.Error IsNot Nothing) OrElse _Notifications Is Nothing Then
         ElseIf e.Cancelled Then
         Else
 
