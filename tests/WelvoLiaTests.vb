@@ -17,11 +17,11 @@ Public Class WelvoLiaTests
     End Sub
 
     <Fact>
-    Public Sub CryptoRoundTripsWithTheOptionsKeyAndKeepsEmptyEmpty()
+    Public Sub CryptoRoundTripsWithTheOptionsKeyKeepsEmptyEmptyAndRefusesAnotherKey()
         Dim Stored As String = Crypto.EncryptString128Bit("p@ssw0rd", "<ENCRYPTION_KEY>")
         Assert.NotEqual("p@ssw0rd", Stored)
         Assert.Equal("p@ssw0rd", Crypto.DecryptString128Bit(Stored, "<ENCRYPTION_KEY>"))
-        Assert.NotEqual("p@ssw0rd", Crypto.DecryptString128Bit(Stored, "another key"))
+        Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() Crypto.DecryptString128Bit(Stored, "another key"))
         Assert.Equal("", Crypto.DecryptString128Bit(Crypto.EncryptString128Bit("", "<ENCRYPTION_KEY>"), "<ENCRYPTION_KEY>"))
         Assert.Equal("", Crypto.DecryptString128Bit("", "<ENCRYPTION_KEY>"))
     End Sub

@@ -94,14 +94,19 @@ Public Class Crypto
             objCryptoStream = New CryptoStream(objMemoryStream, _
             objRijndaelManaged.CreateDecryptor(bytEncryptionKey, bytIV), _
             CryptoStreamMode.Read)
-            objCryptoStream.Read(bytKey, 0, bytKey.Length)
-
-            objCryptoStream.FlushFinalBlock()
+            '** One Read may return part of the text, so read until the stream is done.
+            intLength = 0
+            Do
+                intRemaining = objCryptoStream.Read(bytKey, intLength, bytKey.Length - intLength)
+                intLength += intRemaining
+            Loop While intRemaining > 0
 
             objMemoryStream.Close()
             objCryptoStream.Close()
 
-        Catch
+        Catch When inputByteArray.Length = 0
+            '** An empty string (a setting never saved) decrypts to an empty string; a wrong key
+            '** or a damaged text throws.
         End Try
         '** Return the decrypted bytes as a string.
         Return StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytKey))
@@ -115,7 +120,7 @@ Public Class Crypto
         strReturnValue = vstrStringWithNulls
 
         Do While intPosition > 0
-            intPosition = InStr(intPosition, vstrStringWithNulls, vbNullChar)
+            intPosition = InStr(intPosition, strReturnValue, vbNullChar)
             If intPosition > 0 Then
                 strReturnValue = Left$(strReturnValue, intPosition - 1) & Right$(strReturnValue, Len(strReturnValue) - intPosition)
             End If

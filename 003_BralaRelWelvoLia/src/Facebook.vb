@@ -60,7 +60,7 @@ Public Class FaceBook
     End Sub
 
     Public Shared Sub SendMessage(ByVal UserID As String, ByVal Subject As String, ByVal Message As String)
-        System.Diagnostics.Process.Start("http://www.facebook.com/message.php?id=" & UserID & "&subject=" & Subject & "&msg=" & Message)
+        System.Diagnostics.Process.Start("http://www.facebook.com/message.php?id=" & UserID & "&subject=" & Uri.EscapeDataString(Subject) & "&msg=" & Uri.EscapeDataString(Message))
     End Sub
 
     Public Shared Sub ViewPhotos(ByVal UserID As String)

@@ -14,14 +14,18 @@ Public Class FacebookRSSCollection
         PageREQ.UserAgent = "Mozilla/5.0 (Windows; U; Windows NT 5.1; en-US; rv:1.8.1.2) Gecko/20070219 Firefox/2.0.0.2"
         Dim PageRESP As System.Net.HttpWebResponse = PageREQ.GetResponse()
         Dim SR As System.IO.StreamReader = New System.IO.StreamReader(PageRESP.GetResponseStream)
-        Yah2 = SR.ReadToEnd
-        PageRESP.Close()
+        Try
+            Yah2 = SR.ReadToEnd
+        Finally
+            PageRESP.Close()
+        End Try
         Dim xmldoc As New XmlDocument
         xmldoc.XmlResolver = Nothing
         Try
             xmldoc.LoadXml(Yah2)
         Catch ex As Exception
             Dim blah As String = ex.Message
+            Throw
         End Try
         Dim Items As XmlNodeList = xmldoc.SelectNodes("rss/channel/item")
         Dim Guid As String = ""

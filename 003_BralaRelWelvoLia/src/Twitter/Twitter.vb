@@ -41,6 +41,7 @@ Public Class Twitter
             _TwitterInfo.Status = nodes.Item(0).InnerText
             nodes = xmlDoc.GetElementsByTagName("created_at")
             _TwitterInfo.Created = Replace(nodes.Item(0).InnerText, "+0000 ", "")
+            _TwitterInfo.Success = True
         Catch ex As Exception
             _TwitterInfo = New TwitterInfoStruct
             _TwitterInfo.Success = False
@@ -63,6 +64,7 @@ Public Class Twitter
             Dim StatusRawDate As String = nodes.Item(0).InnerText
             ToReturn.Created = Replace(StatusRawDate, "+0000 ", "")
             ToReturn.Status = LatestStatus
+            ToReturn.Success = True
         Catch ex As Exception
             ToReturn.Status = "Could not retrieve Status"
             ToReturn.Created = CStr(Now)
