@@ -28,6 +28,18 @@ Public Class HomeTests
         Friends.txtFriendSearch.Text = "b"
         Invoke(Friends, "txtFriendSearch_KeyUp", Friends.txtFriendSearch, New KeyEventArgs(Keys.B))
         Assert.Equal({"Ben Hall"}, Names())
+
+        ' A key typed while a pass builds its rows starts a newer pass, whose rows alone stay; the
+        ' rows of earlier passes are let go.
+        Dim Earlier = Friends.Panel1.Controls.OfType(Of ctlFriends)().ToList()
+        Friends.txtFriendSearch.Text = ""
+        Friends.BeginInvoke(New MethodInvoker(Sub()
+                                                  Friends.txtFriendSearch.Text = "c"
+                                                  Invoke(Friends, "txtFriendSearch_KeyUp", Friends.txtFriendSearch, New KeyEventArgs(Keys.C))
+                                              End Sub))
+        Invoke(Friends, "txtFriendSearch_KeyUp", Friends.txtFriendSearch, New KeyEventArgs(Keys.Back))
+        Assert.Equal({"Chloe Diaz"}, Names())
+        Assert.All(Earlier, Sub(Row) Assert.True(Row.IsDisposed))
     End Sub
 
     <Fact>
@@ -39,9 +51,13 @@ Public Class HomeTests
         Dim Captions = Function() Photos.Panel1.Controls.OfType(Of ctlPhotos)().Select(Function(Row) Row.lblDescription.Text).ToArray()
         PumpUntil(Function() Photos.lstAlbums.Enabled AndAlso Captions().Length = 2)
         Assert.Equal({"Summer in Lisbon", "Birthday"}, Photos.lstAlbums.Items.Cast(Of Object)().Select(Function(Item) Item.ToString()).ToArray())
+        Dim Before = Photos.Panel1.Controls.OfType(Of ctlPhotos)().ToList()
         Photos.lstAlbums.SelectedIndex = 1
         PumpUntil(Function() Photos.lstAlbums.Enabled AndAlso Captions().Contains("The cake"))
         Assert.Equal({"The cake", "Everyone"}, Captions())
+        ' The last album's photos are let go, and the loader stays for the next album.
+        Assert.All(Before, Sub(Row) Assert.True(Row.IsDisposed))
+        Assert.Contains(Photos.picLoader, Photos.Panel1.Controls.Cast(Of Control)())
 
         ' A photo opens large; the extras window swaps to events and to a profile, then closes.
         Dim Large As Form = Nothing
@@ -49,7 +65,7 @@ Public Class HomeTests
                                                                    Large = Shown
                                                                    Shown.Close()
                                                                End Sub)
-        Invoke(Photos.Panel1.Controls(0), "picPhoto_Click", Nothing, EventArgs.Empty)
+        Invoke(Photos.Panel1.Controls.OfType(Of ctlPhotos)().First(), "picPhoto_Click", Nothing, EventArgs.Empty)
         Assert.NotNull(Large)
         Main.mnuMyEvents.PerformClick()
         PumpUntil(Function() TypeOf Extras(Main).Panel1.Controls(0) Is ctlMainEvents)
@@ -68,6 +84,8 @@ Public Class HomeTests
         For Each Name In {"one.jpg", "two.jpg", "notes.txt"}
             File.Copy(Path.Combine(Folder, "AccountPictures", "sam.png"), Path.Combine(Pictures, Name), True)
         Next
+        ' A damaged picture has no preview, and the upload goes on.
+        File.WriteAllText(Path.Combine(Pictures, "damaged.jpg"), "not a picture")
         Dim Main As frmMain = TrayTests.Start()
         Main.mnuUploadPhotos.PerformClick()
         PumpUntil(Function() Home(Main).Panel1.Controls.Count > 0 AndAlso TypeOf Home(Main).Panel1.Controls(0) Is ctlMainUploadPhotos)
@@ -92,15 +110,33 @@ Public Class HomeTests
         Upload.lstAlbums.SelectedIndex = 1
         Send()
         Assert.Equal("Upload Complete", Status)
-        Assert.Equal(4, Account().SelectNodes("//Album[@Id='2']/Photo").Count)
+        Assert.Equal(5, Account().SelectNodes("//Album[@Id='2']/Photo").Count)
 
         Upload.radNew.Checked = True
         Upload.txtAlbumName.Text = "Winter"
         Send()
         Dim Created As XmlElement = CType(Account().SelectSingleNode("//Album[@Name='Winter']"), XmlElement)
         Assert.Equal("3", Created.GetAttribute("Id"))
-        Assert.Equal(2, Created.SelectNodes("Photo").Count)
+        Assert.Equal(3, Created.SelectNodes("Photo").Count)
         Assert.True(File.Exists(Path.Combine(Folder, CType(Created.FirstChild, XmlElement).GetAttribute("Picture"))))
+    End Sub
+
+    <Fact>
+    Public Sub AnUploadEndingUnderAnotherViewAndASecondPhotosClickBeforeTheAlbumsCome()
+        Reset()
+        Dim Main As frmMain = TrayTests.Start()
+        Main.mnuUploadPhotos.PerformClick()
+        Dim Shown = Function() Home(Main).Panel1.Controls.Count > 0 AndAlso TypeOf Home(Main).Panel1.Controls(0) Is ctlMainUploadPhotos
+        PumpUntil(Shown)
+        Dim Upload As ctlMainUploadPhotos = CType(Home(Main).Panel1.Controls(0), ctlMainUploadPhotos)
+        Home(Main).UploadPhoto(Path.Combine(Folder, "AccountPictures", "sam.png"))
+        Home(Main).DoSelection(frmHome.ControlTypeEnum.Summary)
+        PumpUntil(Function() Not Home(Main).bgwUploadPhotos.IsBusy AndAlso Home(Main).lblLastChecked.Text.Contains("Upload"))
+        Assert.True(Upload.btnOk.Enabled)
+
+        Invoke(Home(Main), "btnPhotos_Click", Nothing, EventArgs.Empty)
+        Invoke(Home(Main), "btnPhotos_Click", Nothing, EventArgs.Empty)
+        PumpUntil(Function() Shown() AndAlso Not Home(Main).bgwAlbums.IsBusy)
     End Sub
 
     <Fact>
@@ -141,6 +177,26 @@ Public Class HomeTests
         Editor.Status = "gone fishing"
         Invoke(Editor, "txtStatus_KeyPress", Nothing, New KeyPressEventArgs(Chr(13)))
         Assert.Equal("gone fishing", MyStatus())
+    End Sub
+
+    <Fact>
+    Public Sub TheProfileSyncsToTwitterWithoutAFetchAndSaysWhenTwitterRefuses()
+        Reset()
+        Settings.UpdateSetting(Settings.SettingTypes.DisplayTwitterStatus, "False")
+        Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, "True")
+        Settings.UpdateSetting(Settings.SettingTypes.TwitterUsername, Crypto.EncryptString128Bit("sam", "<ENCRYPTION_KEY>"))
+        Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit("secret", "<ENCRYPTION_KEY>"))
+        Dim Main As frmMain = TrayTests.Start()
+        For Each Round In {("secret", "gone fishing"), ("", "Unable to Update Status")}
+            Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit(Round.Item1, "<ENCRYPTION_KEY>"))
+            Main.mnuProfile.PerformClick()
+            Dim Profile As ctlMyProfile = CType(Home(Main).Panel1.Controls(0), ctlMyProfile)
+            Dim Editor As ctlStatus = CType(Field(Profile, "_FacebookStatus"), ctlStatus)
+            Editor.Status = "gone fishing"
+            Invoke(Editor, "txtStatus_KeyPress", Nothing, New KeyPressEventArgs(Chr(13)))
+            PumpUntil(Function() Profile.lblTwitterStatus.Text = Round.Item2)
+        Next
+        Assert.Equal("gone fishing", New WelvoLia.Twitter.Twitter("sam", "secret").GetTwitterStatus().Status)
     End Sub
 
     <Fact>
@@ -201,6 +257,27 @@ Public Class HomeTests
     End Sub
 
     <Fact>
+    Public Sub OptionsSaveWhenTheRunKeyCannotBeOpened()
+        Reset()
+        Dim Main As frmMain = TrayTests.Start()
+        Main.mnuOptions.PerformClick()
+        Dim Options As ctlMainOptions = CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+        Options.intMinutes.Text = "9"
+        Options.chkAutoStart.Checked = True
+        Dim Run As String = "/etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run"
+        Directory.Move(Run, Run & "-aside")
+        Try
+            Options.btnOk.PerformClick()
+        Finally
+            Directory.Move(Run & "-aside", Run)
+        End Try
+        Assert.True(Options.btnOk.Enabled)
+        Assert.Equal("9", Setting(Settings.SettingTypes.NotificationTime))
+        Assert.False(Options.chkAutoStart.Checked)
+        Assert.Equal("False", Setting(Settings.SettingTypes.AutoStartup))
+    End Sub
+
+    <Fact>
     Public Sub OptionsIntervalFallsBackToFive()
         Reset()
         Dim Main As frmMain = TrayTests.Start()
@@ -237,11 +314,19 @@ Public Class HomeTests
             Invoke(Deleted, "btnDelete_Click", Nothing, EventArgs.Empty)
             Assert.Equal(4, Rows().Count)
             Assert.Contains(Deleted.StringGuid, Setting(Settings.SettingTypes.DeletedFeedItems))
+            Dim Shown = Rows()
             Open()
             Assert.Equal(4, Rows().Count)
             Assert.DoesNotContain(Rows(), Function(Row) Row.StringGuid = Deleted.StringGuid)
+            Assert.All(Shown, Sub(Row) Assert.True(Row.IsDisposed))
         End Using
         Open()
         Assert.IsType(Of ctlRssNotDefined)(Feed.Panel1.Controls(0))
+
+        ' A short date is shown as it is.
+        Using Server = Serve(New Dictionary(Of String, String) From {{"/feed.xml", "<rss><channel><item><guid>s</guid><title>A photo</title><pubDate>Today</pubDate></item></channel></rss>"}})
+            Open()
+        End Using
+        Assert.Equal("Today", Rows().Single().MessageTime)
     End Sub
 End Class

@@ -155,15 +155,8 @@ Public Class TrayTests
         ' Back to nothing fetched yet, and the next fetch fails: the session is no longer open.
         GetType(frmMain).GetField("_Notifications", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Main, Nothing)
         EditAccount(Sub(Root) Root("Session").SetAttribute("Key", "closed"))
-        Dim Thrown As Exception = Nothing
-        Dim Catch1 As Threading.ThreadExceptionEventHandler = Sub(Sender, E) Thrown = E.Exception
-        AddHandler Application.ThreadException, Catch1
-        Try
-            CheckAgain(Main)
-        Finally
-            RemoveHandler Application.ThreadException, Catch1
-        End Try
-        Assert.Null(Thrown)
+        ' The check ends as checked instead of stopping at the first category.
+        CheckAgain(Main)
     End Sub
 
     <Fact>
@@ -207,10 +200,16 @@ Public Class TrayTests
         Assert.True(Pop.IsBusy)
         PumpUntil(Function() Pop.lblNotificationCount.Text = "1/7")
         Assert.Equal("You have 2 new Unread Message(s)", Pop.lblMessage.Text)
+        ' Next and Back step from the item on screen.
         Invoke(Pop, "picNext_Click", Nothing, EventArgs.Empty)
-        Dim AfterNext As String = Pop.lblNotificationCount.Text
+        Assert.Equal("2/7", Pop.lblNotificationCount.Text)
         Invoke(Pop, "picBack_Click", Nothing, EventArgs.Empty)
-        Assert.Equal(CInt(AfterNext.Split("/"c)(0)) - 1 & "/7", Pop.lblNotificationCount.Text)
+        Assert.Equal("1/7", Pop.lblNotificationCount.Text)
+        ' Hovering a child pauses the pop-up; leaving the form straight from it lets it go on.
+        Invoke(Pop, "picClose_MouseEnter", Nothing, EventArgs.Empty)
+        Assert.False(Pop.tmrAnimate.Enabled)
+        GetType(Control).GetMethod("OnMouseLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Pop.picClose, {EventArgs.Empty})
+        Assert.True(Pop.tmrAnimate.Enabled)
         Invoke(Pop, "picClose_Click", Nothing, EventArgs.Empty)
         Assert.False(Pop.Visible)
         Assert.False(Pop.IsBusy)

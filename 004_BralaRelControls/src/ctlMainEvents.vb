@@ -45,6 +45,7 @@ Public Class ctlMainEvents
         frm.lblVenue.Focus()
         frm.ShowInTaskbar = False
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class

@@ -9,6 +9,10 @@ Public Class ctlMainFriends
     Private _Friends As Collection(Of User)
     Private WithEvents bgwFriends As BackgroundWorker
     Private _FriendLetterArray As ArrayList
+    ''' <summary>
+    ''' Counts filter passes, so a pass knows when a keystroke during its DoEvents started a newer one.
+    ''' </summary>
+    Private _FilterPass As Integer
 
 
     Public Sub New(ByVal FacebookService As FacebookService)
@@ -45,8 +49,14 @@ Public Class ctlMainFriends
 
         Me.Cursor = Cursors.WaitCursor
         Dim _ctlArray() As ctlFriends
+        _FilterPass += 1
+        Dim Pass As Integer = _FilterPass
 
-        ' Clearing also removes picLoader, since it is a child of Panel1.
+        ' The rows of the last pass are disposed. Clearing also removes picLoader, since it is a
+        ' child of Panel1.
+        For i As Integer = Me.Panel1.Controls.Count - 1 To 0 Step -1
+            If TypeOf Me.Panel1.Controls(i) Is ctlFriends Then Me.Panel1.Controls(i).Dispose()
+        Next
         Me.Panel1.Controls.Clear()
         Dim FriendCount As Integer = 10, Pos As Integer = 0
 
@@ -65,6 +75,8 @@ Public Class ctlMainFriends
                 Application.DoEvents()
             End If
         Next
+        ' A newer pass, started by a keystroke during DoEvents, has already filled the panel.
+        If Pass <> _FilterPass Then Exit Sub
 
         Try
             If _ctlArray IsNot Nothing AndAlso _ctlArray.Length > 0 Then

@@ -126,16 +126,24 @@ Public Class ctlMainOptions
 
     Private Sub CheckAutoStart()
         ' Only the final Run key is opened writable. The parent keys are opened read-only just to
-        ' walk the path.
-        Dim rkApp As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", False).OpenSubKey("Microsoft", False).OpenSubKey("Windows", False).OpenSubKey("CurrentVersion", False).OpenSubKey("Run", True)
-
+        ' walk the path. Where the Run key can't be opened for writing (a user who is not an
+        ' administrator), the box goes back to the saved setting, so nothing changes.
+        Dim rkApp As RegistryKey
         Dim appVal As String = ""
-        ' When the value is absent, GetValue returns Nothing. VB string comparison treats Nothing
-        ' as equal to "", so the tests below read "absent" and "empty" the same way.
-        appVal = CStr(rkApp.GetValue("BralaRel"))
+        Try
+            rkApp = Registry.LocalMachine.OpenSubKey("SOFTWARE", False).OpenSubKey("Microsoft", False).OpenSubKey("Windows", False).OpenSubKey("CurrentVersion", False).OpenSubKey("Run", True)
+
+            ' When the value is absent, GetValue returns Nothing. VB string comparison treats Nothing
+            ' as equal to "", so the tests below read "absent" and "empty" the same way.
+            appVal = CStr(rkApp.GetValue("BralaRel"))
+        Catch ex As Exception
+            Me.chkAutoStart.Checked = CBool(Settings.FetchSetting(Settings.SettingTypes.AutoStartup))
+            Exit Sub
+        End Try
 
         ' The value is deleted only if present and written only if absent. An existing entry is
-        ' left unchanged even if it holds a different path.
+        ' left unchanged even if it holds a different path. If the change fails, the box shows
+        ' the entry as it stands, which AutoStartup then saves.
         If Me.chkAutoStart.Checked.ToString = "False" Then
             Try
                 If appVal <> "" Then
@@ -143,7 +151,7 @@ Public Class ctlMainOptions
                     rkApp.Close()
                 End If
             Catch ex As Exception
-
+                Me.chkAutoStart.Checked = (appVal <> "")
             End Try
         Else
             Try
@@ -152,9 +160,10 @@ Public Class ctlMainOptions
                     rkApp.Close()
                 End If
             Catch ex As Exception
-
+                Me.chkAutoStart.Checked = (appVal <> "")
             End Try
         End If
+        rkApp.Close()
     End Sub
 
     Private Sub chkDisplayTwitterStatus_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSyncTwitterStatusWithFacebook.CheckedChanged

@@ -81,7 +81,10 @@ Public Class ctlMainPhotos
         ' Stays disabled until bgwPhotos completes, so a second selection cannot start the worker
         ' while it is busy.
         lstAlbums.Enabled = False
-        Panel1.Controls.Clear()
+        ' The photos of the last album are disposed; picLoader stays in the panel.
+        For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
+            If TypeOf Panel1.Controls(i) Is ctlPhotos Then Panel1.Controls(i).Dispose()
+        Next
         ' Every item is an AlbumStruct, because the list is bound to _FriendAlbums.
         _AlbumID = DirectCast(lstAlbums.SelectedItem, AlbumStruct).AlbumID
         GetPhotos()
@@ -247,6 +250,7 @@ Public Class ctlMainPhotos
                 Next
                 DirectCast(Me.ParentForm, frmExtras).StatusMessage = "Fetching Photos Completed"
             Catch ex As Exception
+                If TypeOf Me.ParentForm Is frmExtras Then DirectCast(Me.ParentForm, frmExtras).StatusMessage = "Unable to fetch Photos."
             End Try
         End If
         ' Reached on success and on error, but not after the early exit for a closed form.

@@ -45,7 +45,7 @@ Partial Class ctlMainProfile
         Me.lblLastChecked.AutoSize = True
         Me.lblLastChecked.BackColor = System.Drawing.Color.Transparent
         Me.lblLastChecked.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblLastChecked.ForeColor = System.Drawing.Color.White
+        Me.lblLastChecked.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblLastChecked.Location = New System.Drawing.Point(17, 5)
         Me.lblLastChecked.Name = "lblLastChecked"
         Me.lblLastChecked.Size = New System.Drawing.Size(81, 13)

@@ -104,6 +104,9 @@ Public Class ctlMainRss
 
             'Clear the panel
             picLoader.Visible = True
+            For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
+                Panel1.Controls(i).Dispose()
+            Next
             Panel1.Controls.Clear()
 
             'Update the last checked textbox
@@ -305,7 +308,7 @@ Public Class ctlMainRss
 
                         Loop
 
-                        .MessageTime = rssItem.PubDate.Substring(0, 25) 'Because of the +- at the end of the time stamp
+                        .MessageTime = Strings.Left(rssItem.PubDate, 25) 'Because of the +- at the end of the time stamp
                         .LinkMessage = "View"
                         .LinkLocation = rssItem.Link
                         .StringGuid = rssItem.Guid

@@ -268,8 +268,7 @@ Public Class ctlMyProfile
     Private Sub GetTwitterStatus_Async(ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
         ' The client is created once, on the worker thread, from the decrypted stored login. The
-        ' update worker reuses it and never creates it, so an update only reaches the service
-        ' after a fetch has built _Twitter.
+        ' update worker reuses it, or creates it when no fetch has.
         If _Twitter Is Nothing Then
 
             Dim TwitterPassword As String = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
@@ -338,6 +337,11 @@ Public Class ctlMyProfile
 
     Private Sub UpdateTwitterStatus_Async(ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
+        ' Without a fetch before (the Twitter display is off, or it has not finished), the client
+        ' is made here, as the fetch makes it.
+        If _Twitter Is Nothing Then
+            _Twitter = New BralaRel.WelvoLia.Twitter.Twitter(Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>"), Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>"))
+        End If
         _Twitter.UpdateTwitterStatus(CStr(e.Argument))
 
     End Sub
@@ -351,8 +355,11 @@ Public Class ctlMyProfile
 
     Private Sub _bgwUpdateTwitter_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _bgwUpdateTwitter.RunWorkerCompleted
 
-        If e.Error IsNot Nothing Then
-
+        ' A failed update closes the editor and says so; the edit link opens it again.
+        If e.Error IsNot Nothing OrElse Not _Twitter.TwitterInfo.Success Then
+            _TwitterStatus.Visible = False
+            lblTwitterStatus.Visible = True
+            lblTwitterStatus.Text = "Unable to Update Status"
         Else
             'callback on success finished successfully
             lblTwitterLastUpdated.Text = _Twitter.TwitterInfo.Created

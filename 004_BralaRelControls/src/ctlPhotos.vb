@@ -58,6 +58,7 @@ Public Class ctlPhotos
         Dim oLargePhotoForm As New frmLargePhoto(_Photo.PictureBig)
         oLargePhotoForm.StartPosition = FormStartPosition.CenterScreen
         oLargePhotoForm.ShowDialog()
+        oLargePhotoForm.Dispose()
 
         Me.Cursor = Cursors.Default
 

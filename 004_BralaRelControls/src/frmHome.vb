@@ -51,6 +51,7 @@ Public Class frmHome
     ''' are the corner ellipse width and height in pixels.
     ''' </summary>
     Private Declare Function CreateRoundRectRgn Lib "Gdi32.dll" (ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
+    Private Declare Function DeleteObject Lib "Gdi32.dll" (ByVal hObject As IntPtr) As Boolean
 
     Public Enum ControlTypeEnum
         None
@@ -127,8 +128,11 @@ Public Class frmHome
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        ' Add any initialization after the InitializeComponent() call.
-        Me.Region = Region.FromHrgn(CreateRoundRectRgn(0, 0, Me.Width + 1, Me.Height + 1, 9, 9))
+        ' Add any initialization after the InitializeComponent() call. The Region is a copy, so
+        ' the handle is deleted.
+        Dim hRgn As IntPtr = CreateRoundRectRgn(0, 0, Me.Width + 1, Me.Height + 1, 9, 9)
+        Me.Region = Region.FromHrgn(hRgn)
+        DeleteObject(hRgn)
         _ControlType = ControlTypeEnum.None
         Me._FacebookService = FacebookService
         _User = FacebookService.GetUserInfo
@@ -368,6 +372,7 @@ Public Class frmHome
                 lblLastChecked.Text = "Album Created Successfully"
             Catch ex As Exception
                 MsgBox("Album was not Created Successfully for some unknown reason. Please try again.")
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
         Else
@@ -430,26 +435,24 @@ Public Class frmHome
     End Sub
 
     ''' <summary>
-    ''' Both outcomes re-enable the upload button and reset the cursor. The upload control must
-    ''' still be first in the panel.
+    ''' Both outcomes re-enable the upload button and reset the cursor, whichever view the panel
+    ''' shows by then.
     ''' </summary>
     Private Sub bgwUploadPhotos_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUploadPhotos.RunWorkerCompleted
         If Not e.Error Is Nothing Then
             lblLastChecked.Text = "Unable to Upload Photos. Please try again."
-            Dim UploadControl As ctlMainUploadPhotos = Panel1.Controls(0)
-            UploadControl.btnOk.Enabled = True
+            _AlbumForm.btnOk.Enabled = True
             Me.Cursor = Cursors.Default
         Else
             lblLastChecked.Text = "Uploading Photos Completed"
-            Dim UploadControl As ctlMainUploadPhotos = Panel1.Controls(0)
-            UploadControl.btnOk.Enabled = True
+            _AlbumForm.btnOk.Enabled = True
             Me.Cursor = Cursors.Default
         End If
     End Sub
 
     Private Sub GetAlbums(ByVal UserID As String)
         lblLastChecked.Text = "Fetching Albums..."
-        bgwAlbums.RunWorkerAsync(UserID)
+        If Not bgwAlbums.IsBusy Then bgwAlbums.RunWorkerAsync(UserID)
     End Sub
 
     Private Sub GetAlbums_Async(ByVal worker As BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)

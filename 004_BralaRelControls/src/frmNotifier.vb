@@ -117,13 +117,14 @@ Public Class frmNotifier
         If _NotificationIndex < _Notifications.Count - 1 Then
             _NotificationIndex = _NotificationIndex + 1
             ' Skipping ahead by hand takes one 1500 slot off the total time on screen, and Back
-            ' gives it back. The index is shared with the timer, which shows the item at this
-            ' index on its next 1500 mark.
+            ' gives it back. The index is shared with the timer, which shows the item after this
+            ' one on its next 1500 mark.
             _TimeToWait = _TimeToWait - 1500
             Me.NotificationDisplay = CType(_Notifications.Item(_NotificationIndex), BralaRel.WelvoLia.Notifier.NotifierData)
 
         Else
-            ' A disabled PictureBox raises no Click, so only Back enables stepping forward again.
+            ' A disabled PictureBox raises no Click, so only Back or the next batch enables stepping
+            ' forward again.
             Me.picNext.Enabled = False
         End If
 
@@ -161,6 +162,7 @@ Private Sub frmNotifier_VisibleChanged(ByVal sender As Object, ByVal e As System
 
         Me.Location = New Point(x, Screen.PrimaryScreen.WorkingArea.Bottom - 116 - 10)
         Me.Show()
+        Me.picNext.Enabled = True
         ' Adds each item's TimeToWait, or 1500 when it is 0, onto the current total. The total is
         ' zeroed only by closing or by the end of the slide-out.
         For Each nd As BralaRel.WelvoLia.Notifier.NotifierData In Me.Notifications
@@ -182,14 +184,15 @@ Private Sub frmNotifier_VisibleChanged(ByVal sender As Object, ByVal e As System
         Else
             ' _WaitTime moves in steps of 10, so this fires at 220, 1720, 3220 and so on. The
             ' first item appears just after the slide-in ends and each later one 1500 later. The
-            ' index stops at the last item, which is then shown again.
+            ' index stops at the last item, which is then shown again. The index is the item on
+            ' screen, so Next and Back step from it.
             If (_WaitTime - 220) Mod 1500 = 0 Then
 
-                Me.NotificationDisplay = CType(_Notifications.Item(_NotificationIndex), BralaRel.WelvoLia.Notifier.NotifierData)
-                If _NotificationIndex < _Notifications.Count - 1 Then
+                If _WaitTime > 220 AndAlso _NotificationIndex < _Notifications.Count - 1 Then
 
                     _NotificationIndex = _NotificationIndex + 1
                 End If
+                Me.NotificationDisplay = CType(_Notifications.Item(_NotificationIndex), BralaRel.WelvoLia.Notifier.NotifierData)
             End If
 
             ' The slide-in adds to _WaitTime only while the form still moves. From the start at
@@ -225,14 +228,14 @@ Private Sub frmNotifier_VisibleChanged(ByVal sender As Object, ByVal e As System
 #End Region
 
     ''' <summary>
-    ''' Hovering over the form or any child control pauses the animation. Only the form's MouseLeave
-    ''' resumes it.
+    ''' Hovering over the form or any child control pauses the animation. Leaving the form or one
+    ''' of those children resumes it; entering the next one pauses it again.
     ''' </summary>
     Private Sub frmNotifier_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
         tmrAnimate.Stop()
     End Sub
 
-    Private Sub frmNotifier_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub frmNotifier_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave, Label1.MouseLeave, lblMessage.MouseLeave, lnkLink.MouseLeave, picClose.MouseLeave, picPicture.MouseLeave, picNext.MouseLeave, picBack.MouseLeave
         tmrAnimate.Start()
     End Sub
 

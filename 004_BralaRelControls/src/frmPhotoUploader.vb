@@ -9,6 +9,7 @@ Public Class frmPhotoUploader
 
 #Region " Form Shape "
     Private Declare Function CreateRoundRectRgn Lib "Gdi32.dll" (ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
+    Private Declare Function DeleteObject Lib "Gdi32.dll" (ByVal hObject As IntPtr) As Boolean
 #End Region
 
     Public Sub New(ByVal Caller As Form, ByVal AlbumID As String, ByVal AlbumName As String, ByVal AlbumLocation As String, ByVal AlbumDescription As String)
@@ -16,8 +17,11 @@ Public Class frmPhotoUploader
         InitializeComponent()
 
         ' This runs after InitializeComponent so Width and Height are set. The +1 keeps the right
-        ' and bottom edges inside the region, giving 0,0,631,451 at the 630x450 size.
-        Me.Region = Region.FromHrgn(CreateRoundRectRgn(0, 0, Me.Width + 1, Me.Height + 1, 11, 11))
+        ' and bottom edges inside the region, giving 0,0,631,451 at the 630x450 size. The Region
+        ' is a copy, so the handle is deleted.
+        Dim hRgn As IntPtr = CreateRoundRectRgn(0, 0, Me.Width + 1, Me.Height + 1, 11, 11)
+        Me.Region = Region.FromHrgn(hRgn)
+        DeleteObject(hRgn)
 
         lblAlbum.Text = "Uploading to: " & AlbumName
 
@@ -132,10 +136,17 @@ Public Class frmPhotoUploader
         ' Each tick starts at most one upload, and only when the caller's background worker is
         ' idle, so files go up one at a time, at most one per timer interval.
         If DirectCast(_Caller, frmHome).bgwUploadPhotos.IsBusy Then Exit Sub
+        ' The last preview is let go, which also frees its file.
+        If picImage.Image IsNot Nothing Then picImage.Image.Dispose()
 
         If _Files.Count > 0 Then
             Dim pic As String = CStr(_Files(0))
-            picImage.Image = System.Drawing.Image.FromFile(pic)
+            ' A file that is no picture goes up without a preview.
+            Try
+                picImage.Image = System.Drawing.Image.FromFile(pic)
+            Catch ex As Exception
+                picImage.Image = Nothing
+            End Try
 
             lblUploadingFile.Text = "Uploading: " & pic
             DirectCast(_Caller, frmHome).UploadPhoto(pic)

@@ -1,5 +1,6 @@
-/* Stand-in for the one Gdi32.dll call BralaRel.Controls makes (CreateRoundRectRgn), which Mono
-   lacks. It returns a GDI+ region of the rounded rectangle, which Mono's Region.FromHrgn takes. */
+/* Stand-in for the Gdi32.dll calls BralaRel.Controls makes (CreateRoundRectRgn, DeleteObject), which
+   Mono lacks. It returns a GDI+ region of the rounded rectangle, which Mono's Region.FromHrgn copies,
+   and DeleteObject frees that region again. */
 typedef void GpPath;
 typedef void GpRegion;
 extern int GdipCreatePath(int fillMode, GpPath **path);
@@ -7,6 +8,7 @@ extern int GdipAddPathArcI(GpPath *path, int x, int y, int width, int height, fl
 extern int GdipClosePathFigure(GpPath *path);
 extern int GdipCreateRegionPath(GpPath *path, GpRegion **region);
 extern int GdipDeletePath(GpPath *path);
+extern int GdipDeleteRegion(GpRegion *region);
 
 void *CreateRoundRectRgn(int left, int top, int right, int bottom, int width, int height)
 {
@@ -21,4 +23,9 @@ void *CreateRoundRectRgn(int left, int top, int right, int bottom, int width, in
     GdipCreateRegionPath(path, &region);
     GdipDeletePath(path);
     return region;
+}
+
+int DeleteObject(void *region)
+{
+    return GdipDeleteRegion(region) == 0;
 }
