@@ -165,17 +165,15 @@ Public Class frmHome
     End Sub
 
     ''' <summary>
-    ''' Assumes the panel's first control is the ctlMainUploadPhotos. Any other control there makes
-    ''' this cast throw.
+    ''' The upload control is the one the album fetch made, whichever view the panel shows now (the
+    ''' tray menu can switch it while the uploader is open).
     ''' </summary>
     Private Sub _PhotoUploaderForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles _PhotoUploaderForm.FormClosed
-        Dim UploadControl As ctlMainUploadPhotos = Panel1.Controls(0)
-        UploadControl.btnOk.Enabled = True
+        _AlbumForm.btnOk.Enabled = True
     End Sub
 
     Private Sub _PhotoUploaderForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles _PhotoUploaderForm.FormClosing
-        Dim UploadControl As ctlMainUploadPhotos = Panel1.Controls(0)
-        UploadControl.btnOk.Enabled = True
+        _AlbumForm.btnOk.Enabled = True
     End Sub
 
     ''' <summary>
@@ -394,8 +392,7 @@ Public Class frmHome
         Files(0) = File
         lblLastChecked.Text = "Uploading Photos..."
         bgwUploadPhotos.RunWorkerAsync(Files)
-        Dim UploadControl As ctlMainUploadPhotos = Panel1.Controls(0)
-        UploadControl.btnOk.Enabled = False
+        _AlbumForm.btnOk.Enabled = False
     End Sub
 
     Public Sub UploadPhotos(ByVal Files() As String)
