@@ -104,10 +104,10 @@ Public Class ctlMainRss
 
             'Clear the panel
             picLoader.Visible = True
+            'Each control leaves the panel as it is disposed
             For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
                 Panel1.Controls(i).Dispose()
             Next
-            Panel1.Controls.Clear()
 
             'Update the last checked textbox
             DirectCast(Me.ParentForm, frmHome).lblLastChecked.Text = "Checking for New Feeds"
