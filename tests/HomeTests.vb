@@ -12,6 +12,11 @@ Public Class HomeTests
         Return TrayTests.Home(Main)
     End Function
 
+    Private Shared Function OpenOptions(ByVal Main As frmMain) As ctlMainOptions
+        Main.mnuOptions.PerformClick()
+        Return CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+    End Function
+
     Private Shared Function Extras(ByVal Main As frmMain) As frmExtras
         Return Home(Main)._ExtrasForm
     End Function
@@ -224,8 +229,7 @@ Public Class HomeTests
     Public Sub OptionsSaveWhatLoadAndTheTrayReadBack()
         Reset()
         Dim Main As frmMain = TrayTests.Start()
-        Main.mnuOptions.PerformClick()
-        Dim Options As ctlMainOptions = CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+        Dim Options As ctlMainOptions = OpenOptions(Main)
         Options.intMinutes.Text = "7"
         Options.chkUnreadPokes.Checked = False
         Options.chkPlayDefaultSound.Checked = False
@@ -236,8 +240,7 @@ Public Class HomeTests
         Options.txtRssFeed.Text = "http://localhost:8642/feed.xml"
         Options.btnOk.PerformClick()
 
-        Main.mnuOptions.PerformClick()
-        Dim Again As ctlMainOptions = CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+        Dim Again As ctlMainOptions = OpenOptions(Main)
         Assert.NotSame(Options, Again)
         Assert.Equal("7", Again.intMinutes.Text)
         Assert.False(Again.chkUnreadPokes.Checked)
@@ -260,8 +263,7 @@ Public Class HomeTests
     Public Sub OptionsSaveWhenTheRunKeyCannotBeOpened()
         Reset()
         Dim Main As frmMain = TrayTests.Start()
-        Main.mnuOptions.PerformClick()
-        Dim Options As ctlMainOptions = CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+        Dim Options As ctlMainOptions = OpenOptions(Main)
         Options.intMinutes.Text = "9"
         Options.chkAutoStart.Checked = True
         Dim Run As String = "/etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run"
@@ -282,8 +284,7 @@ Public Class HomeTests
         Reset()
         Dim Main As frmMain = TrayTests.Start()
         Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, "0")
-        Main.mnuOptions.PerformClick()
-        Dim Options As ctlMainOptions = CType(Home(Main).Panel1.Controls(0), ctlMainOptions)
+        Dim Options As ctlMainOptions = OpenOptions(Main)
         Assert.Equal("5", Options.intMinutes.Text)
         Assert.Equal("5", Setting(Settings.SettingTypes.NotificationTime))
         Options.intMinutes.Text = "soon"
