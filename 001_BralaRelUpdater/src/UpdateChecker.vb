@@ -18,8 +18,8 @@ Public Class UpdateChecker
     _UpdateURI = My.Settings.UpdateURI
     _ManifestFile = "ServerManifest.xml"
 
-    Dim fileName As String = _UpdateURI & _ManifestFile
-    Dim request As WebRequest = WebRequest.Create(fileName)
+    Dim manifestURI As String = _UpdateURI & _ManifestFile
+    Dim request As WebRequest = WebRequest.Create(manifestURI)
     Dim response As WebResponse = request.GetResponse()
     Dim stream As Stream = response.GetResponseStream()
     Dim doc As XmlDocument = New XmlDocument()
@@ -31,7 +31,7 @@ Public Class UpdateChecker
     End Try
 
     Dim nodes As XmlNodeList = doc.SelectNodes("update/name")
-    Dim filename2 As String = ""
+    Dim fileName As String = ""
     Dim versionRaw As String = ""
     Dim filemoddate As String = ""
     Dim result As Boolean = False
@@ -39,9 +39,9 @@ Public Class UpdateChecker
     For i As Integer = 0 To nodes.Count - 1
       Dim node As XmlNode = nodes.Item(i).SelectSingleNode("filename")
       If node IsNot Nothing Then
-        filename2 = node.InnerText
+        fileName = node.InnerText
       Else
-        filename2 = ""
+        fileName = ""
       End If
 
       node = nodes.Item(i).SelectSingleNode("fileversion")
@@ -58,20 +58,18 @@ Public Class UpdateChecker
         filemoddate = ""
       End If
 
-      Dim tmpFile As String = StartupPath & "\" & Now.TimeOfDay.TotalMilliseconds
       Dim Match As Boolean = False
-      Dim FilePath As String = StartupPath & "\" & filename2
+      Dim FilePath As String = StartupPath & "\" & fileName
       Dim ServerFileDate As Date = CDate(filemoddate)
-      Dim exists As Boolean = System.IO.File.Exists(FilePath)
-      If exists = False Then
+      If Not System.IO.File.Exists(FilePath) Then
         Match = True
       Else
         If versionRaw <> "" Then
           Dim ver As Diagnostics.FileVersionInfo = GetVersionInfo(FilePath)
-          Dim clientfileversion As String = GetVersion(versionRaw)
-          Dim serverfileversion As String = GetVersion(CStr(ver.FileMajorPart) & "." & CStr(ver.FileMinorPart) & "." & CStr(ver.FileBuildPart) & "." & CStr(ver.FilePrivatePart))
+          Dim serverfileversion As String = GetVersion(versionRaw)
+          Dim clientfileversion As String = GetVersion(CStr(ver.FileMajorPart) & "." & CStr(ver.FileMinorPart) & "." & CStr(ver.FileBuildPart) & "." & CStr(ver.FilePrivatePart))
 
-          Match = clientfileversion > serverfileversion
+          Match = serverfileversion > clientfileversion
           If Match = False Then
             Match = ServerFileDate > System.IO.File.GetLastWriteTimeUtc(FilePath)
           End If
@@ -79,16 +77,12 @@ Public Class UpdateChecker
           Match = ServerFileDate > System.IO.File.GetLastWriteTimeUtc(FilePath)
         End If
       End If
-      If Match = True AndAlso filename2 <> "BralaRel.Updater.exe" Then
+      If Match = True AndAlso fileName <> "BralaRel.Updater.exe" Then
         result = True
-        _WebClient.DownloadFile(_UpdateURI & filename2, FilePath)
+        _WebClient.DownloadFile(_UpdateURI & fileName, FilePath)
       End If
     Next
-    If result = True Then
-      Check = True
-    Else
-      Check = False
-    End If
+    Return result
   End Function
 
   Public Shared Function Check1() As Boolean
@@ -128,23 +122,20 @@ Public Class UpdateChecker
         Dim FileTime As String = Node.ChildNodes.Item(3).InnerText
         Dim ServerFileDate As DateTime = CDate(FileDate & " " & FileTime)
 
-        Dim tmpFile As String = StartupPath & "\" & Now.TimeOfDay.TotalMilliseconds
         Dim matchfound As Boolean = False
 
         Dim FilePath As String = System.Windows.Forms.Application.StartupPath & "\" & LocalFileName
         'Compare versions
-        Dim exists = System.IO.File.Exists(FilePath)
-
-        If exists = False Then
+        If Not System.IO.File.Exists(FilePath) Then
           matchfound = True
         Else
           'check file version
           If FileVersionNumber <> "" Then
             Dim ver As Diagnostics.FileVersionInfo = GetVersionInfo(FilePath)
-            Dim clientfileversion As String = GetVersion(FileVersionNumber)
-            Dim serverfileversion As String = GetVersion(CStr(ver.FileMajorPart) & "." & CStr(ver.FileMinorPart) & "." & CStr(ver.FileBuildPart) & "." & CStr(ver.FilePrivatePart))
+            Dim serverfileversion As String = GetVersion(FileVersionNumber)
+            Dim clientfileversion As String = GetVersion(CStr(ver.FileMajorPart) & "." & CStr(ver.FileMinorPart) & "." & CStr(ver.FileBuildPart) & "." & CStr(ver.FilePrivatePart))
 
-            matchfound = clientfileversion > serverfileversion
+            matchfound = serverfileversion > clientfileversion
             If matchfound = False Then
               matchfound = ServerFileDate > System.IO.File.GetLastWriteTimeUtc(FilePath)
             End If
@@ -161,12 +152,7 @@ Public Class UpdateChecker
 
       Next
 
-      If result = True Then
-        Check1 = True
-        Exit Function
-      End If
-      Check1 = False
-      Exit Function
+      Return result
 
     Catch ex As Exception
       System.Windows.Forms.MessageBox.Show(ex.ToString)
