@@ -36,57 +36,54 @@ Public Class UpdateChecker
 
         Dim replace As Boolean = False
         For i As Integer = 0 To selected_nodes.Count - 1
-            Dim elname As XmlNode
+            Dim node As XmlNode
 
-            elname = selected_nodes.Item(i).SelectSingleNode("filename")
-            If elname IsNot Nothing Then
-                name = elname.InnerText
+            node = selected_nodes.Item(i).SelectSingleNode("filename")
+            If node IsNot Nothing Then
+                name = node.InnerText
             Else
                 name = ""
             End If
 
-            elname = selected_nodes.Item(i).SelectSingleNode("fileversion")
-            If elname IsNot Nothing Then
-                ver = elname.InnerText
+            node = selected_nodes.Item(i).SelectSingleNode("fileversion")
+            If node IsNot Nothing Then
+                ver = node.InnerText
             Else
                 ver = ""
             End If
 
-            elname = selected_nodes.Item(i).SelectSingleNode("FileModifiedDate")
-            If elname IsNot Nothing Then
-                ModifiedDate = elname.InnerText
+            node = selected_nodes.Item(i).SelectSingleNode("FileModifiedDate")
+            If node IsNot Nothing Then
+                ModifiedDate = node.InnerText
             Else
                 ModifiedDate = ""
             End If
 
-            Dim temp_filename As String = Application.StartupPath & "\" & Now.TimeOfDay.TotalMilliseconds
             Dim download As Boolean = False
-            Dim exe_filename As String = Application.StartupPath & "\" & name
+            Dim local_filename As String = Application.StartupPath & "\" & name
             Dim server_file_modified As DateTime = CDate(ModifiedDate)
 
 
-            Dim ExeFileExists As Boolean = File.Exists(exe_filename)
-
-            If Not ExeFileExists Then
+            If Not File.Exists(local_filename) Then
                 download = True
 
             ElseIf ver <> "" Then
-                Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(exe_filename)
+                Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(local_filename)
 
                 download = (GetVersion(ver) > GetVersion(versionInfo.FileMajorPart & "." & versionInfo.FileMinorPart & "." & versionInfo.FileBuildPart & "." & versionInfo.FilePrivatePart))
 
                 If Not download Then
-                    download = server_file_modified > File.GetLastWriteTimeUtc(exe_filename)
+                    download = server_file_modified > File.GetLastWriteTimeUtc(local_filename)
                 End If
             Else
-                download = server_file_modified > File.GetLastWriteTimeUtc(exe_filename)
+                download = server_file_modified > File.GetLastWriteTimeUtc(local_filename)
             End If
 
             If (download) Then
 
                 If name = "BralaRel.Updater.exe" Then
                     _WebClient.CachePolicy = New System.Net.Cache.RequestCachePolicy(System.Net.Cache.RequestCacheLevel.NoCacheNoStore)
-                    _WebClient.DownloadFile(_UpdateURI & name, exe_filename)
+                    _WebClient.DownloadFile(_UpdateURI & name, local_filename)
                 Else
                     replace = True
                 End If
@@ -97,10 +94,7 @@ Public Class UpdateChecker
         Next
 
 
-        If replace Then
-            Return True
-        End If
-        Return False
+        Return replace
     End Function
     Public Shared Function Check1() As Boolean
 
@@ -117,42 +111,38 @@ Public Class UpdateChecker
 
         Dim replace As Boolean = False
         Try
-            Dim updateURLs As XmlDocument = New XmlDocument
-            updateURLs.Load(Application.StartupPath + "\" + _ManifestFile)
+            Dim manifest As XmlDocument = New XmlDocument
+            manifest.Load(Application.StartupPath + "\" + _ManifestFile)
 
-            Dim selected_nodes As XmlNodeList = updateURLs.SelectNodes("/update/name")
+            Dim selected_nodes As XmlNodeList = manifest.SelectNodes("/update/name")
 
             For Each p As XmlNode In selected_nodes
 
                 Dim file_attr As String = p.Attributes.GetNamedItem("file").Value
                 Dim filename As String = p.ChildNodes.Item(0).InnerText
                 Dim new_version As String = p.ChildNodes.Item(1).InnerText
-                Dim date_string1 As String = p.ChildNodes.Item(2).InnerText
-                Dim date_string2 As String = p.ChildNodes.Item(3).InnerText
-                Dim server_date As DateTime = CDate(date_string1 + " " + date_string2)
-                Dim temp_filename As String = Application.StartupPath & "\" & Now.TimeOfDay.TotalMilliseconds
+                Dim file_date As String = p.ChildNodes.Item(2).InnerText
+                Dim file_time As String = p.ChildNodes.Item(3).InnerText
+                Dim server_file_modified As DateTime = CDate(file_date + " " + file_time)
                 Dim download As Boolean = False
-                Dim exe_filename As String = Application.StartupPath + "\" + filename
-                Dim server_file_modified As DateTime = server_date
-                Dim ExeFileExists As Boolean = File.Exists(exe_filename)
-
-                If Not ExeFileExists Then
+                Dim local_filename As String = Application.StartupPath + "\" + filename
+                If Not File.Exists(local_filename) Then
                     download = True
                 ElseIf new_version <> "" Then
-                    Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(exe_filename)
+                    Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(local_filename)
                     download = (GetVersion(new_version) > GetVersion(versionInfo.FileMajorPart & "." & versionInfo.FileMinorPart & "." & versionInfo.FileBuildPart & "." & versionInfo.FilePrivatePart))
                     If Not download Then
-                        download = server_file_modified > File.GetLastWriteTimeUtc(exe_filename)
+                        download = server_file_modified > File.GetLastWriteTimeUtc(local_filename)
                     End If
                 Else
-                    download = server_file_modified > File.GetLastWriteTimeUtc(exe_filename)
+                    download = server_file_modified > File.GetLastWriteTimeUtc(local_filename)
                 End If
 
                 If download Then
 
                     If filename = "BralaRel.Updater.exe" Then
                         _WebClient.CachePolicy = New System.Net.Cache.RequestCachePolicy(System.Net.Cache.RequestCacheLevel.NoCacheNoStore)
-                        _WebClient.DownloadFile(_UpdateURI + filename, exe_filename)
+                        _WebClient.DownloadFile(_UpdateURI + filename, local_filename)
                     Else
                         replace = True
                     End If
@@ -161,11 +151,7 @@ Public Class UpdateChecker
 
             Next p
 
-            If replace Then
-                Return True
-            Else
-                Return False
-            End If
+            Return replace
 
         Catch ex As Exception
         End Try
