@@ -141,7 +141,7 @@ Public Class frmMain
     ''' Login runs on the UI thread before the timer starts, so the first timed check comes one full
     ''' interval after start-up.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ''# Hide Menubar form
         Me.NotifyIcon1.Visible = True
@@ -184,14 +184,12 @@ Public Class frmMain
     Private Sub _SummaryControl_ControlDeleted(ByVal ControlID As System.Guid) Handles _SummaryControl.ControlDeleted
         Dim index As Integer = 0
         Dim found As Boolean = False
-        Dim [ctype] As WelvoLia.FaceBook.NotificationTypes
         Dim oldLocation As Point
         Dim shift As Integer = 0
         ' Every control in Panel1 must implement ISummaryControl, or this cast fails while walking
         ' the list.
         For Each item As ISummaryControl In _SummaryControl.Panel1.Controls
             If item.ControlID = ControlID Then
-                [ctype] = item.ControlType
                 oldLocation = item.ControlLocation
                 found = True
                 Select Case item.ControlType
@@ -378,9 +376,9 @@ Public Class frmMain
                     ''#Set Twitter Status
                     Try
 
-                        Dim tUserName As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
-                        Dim tPassword As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
-                        Dim tObj As New WelvoLia.Twitter.Twitter(tPassword, tUserName)
+                        Dim tPassword As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
+                        Dim tUserName As String = WelvoLia.Crypto.DecryptString128Bit(WelvoLia.Settings.FetchSetting(WelvoLia.Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
+                        Dim tObj As New WelvoLia.Twitter.Twitter(tUserName, tPassword)
                         tObj.UpdateTwitterStatus(stat.UserStatus)
 
                     Catch ex As Exception
@@ -514,8 +512,6 @@ Public Class frmMain
             Me.NotifyIcon1.Visible = False
             Me.NotifyIcon1.Icon = Nothing
             Try
-
-                Dim updateFile As String = Application.StartupPath + "\BralaRel.Updater.exe"
 
                 Dim pi As New ProcessStartInfo(Application.StartupPath + "\BralaRel.Updater.exe")
                 Process.Start(pi)
@@ -709,7 +705,7 @@ Public Class frmMain
                 _FacebookService.ConnectToFacebook()
                 ''# Save the session
                 Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.secret, _FacebookService.Secret)
-                SaveFace()
+                SaveSession()
 
                 ''# User Info
                 _User = _FacebookService.GetUserInfo()
@@ -740,7 +736,7 @@ Public Class frmMain
 
             Try
                 _FacebookService.GetLoggedInUser()
-                SaveFace()
+                SaveSession()
 
                 ''# User Info
                 _User = _FacebookService.GetUserInfo()
@@ -869,7 +865,7 @@ Public Class frmMain
     ''' The session is kept only if it does not expire. An expiring session is cleared, so the next
     ''' start does a fresh connect instead of restoring it.
     ''' </summary>
-    Private Sub SaveFace()
+    Private Sub SaveSession()
         If Not _FacebookService.SessionExpires Then
             Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.KeepLoggedIn, "True")
             Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.SessionKey, _FacebookService.SessionKey)
@@ -1063,21 +1059,19 @@ Public Class frmMain
             For Each requestor As String In _Notifications.FriendRequests
                 ''# check for each new user 
                 If Not displayedUsers.Contains(requestor) Then
-                    ' This local _User hides the field of the same name, so the signed-in user is
-                    ' left untouched.
-                    Dim _User As System.Collections.ObjectModel.Collection(Of Facebook.Entity.User)
+                    Dim requestorInfo As System.Collections.ObjectModel.Collection(Of Facebook.Entity.User)
                     Dim requestorName As String
-                    Dim requestoraPic As Drawing.Image
-                    _User = _FacebookService.GetUserInfo(requestor)
+                    Dim requestorPic As Drawing.Image
+                    requestorInfo = _FacebookService.GetUserInfo(requestor)
                     ' Only the first entry returned for the requestor id is used.
-                    requestorName = _User(0).Name
-                    requestoraPic = _User(0).PictureSmall
+                    requestorName = requestorInfo(0).Name
+                    requestorPic = requestorInfo(0).PictureSmall
 
                     ''# Send Balloon Notification
                     ''# Add to collection
                     Dim newdata As New WelvoLia.Notifier.NotifierData
                     newdata.NotifyContent = requestorName + " wants to be your Friend!"
-                    newdata.NotifyImage = requestoraPic
+                    newdata.NotifyImage = requestorPic
                     newdata.NotifyLinkText = "View Invite"
                     newdata.NotificationType = WelvoLia.FaceBook.NotificationTypes.FriendInvite
                     _PopMessage.Notifications.Add(newdata)
@@ -1088,7 +1082,7 @@ Public Class frmMain
                         .Location = New Point(10, 5)
                         .Message = requestorName + " wants to be your Friend!"
                         .MessageTime = Format(Now, "hh:mm")
-                        .ControlPicture = requestoraPic
+                        .ControlPicture = requestorPic
                     End With
 
                     '' Shift down all the current contents
@@ -1109,14 +1103,14 @@ Public Class frmMain
             Next
 
             '' update friend requestor count
-            Dim newcount As String = ""
+            Dim requestorIDs As String = ""
             For Each usr As String In displayedUsers
                 If displayedUsers.Count > 1 Then
-                    newcount = newcount + ","
+                    requestorIDs = requestorIDs + ","
                 End If
-                newcount = newcount + usr
+                requestorIDs = requestorIDs + usr
             Next
-            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequests, newcount)
+            Settings.UpdateSetting(WelvoLia.Settings.SettingTypes.FriendRequests, requestorIDs)
 
         Else
             ''# Update menu
