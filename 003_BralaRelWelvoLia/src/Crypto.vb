@@ -5,7 +5,7 @@ Public Class Crypto
     Public Shared Function EncryptString128Bit(ByVal vstrTextToBeEncrypted As String, ByVal vstrEncryptionKey As String) As String
 
         Dim bytValue() As Byte
-        Dim bytKey() As Byte
+        Dim bytEncrypted() As Byte
         Dim bytEncryptionKey() As Byte
         Dim InitVector() As Byte = {121, 241, 10, 1, 132, 74, 11, 39, 255, 91, 45, 78, 14, 211, 22, 62}
         Dim intLength As Integer
@@ -46,7 +46,7 @@ Public Class Crypto
 
             objCryptoStream.FlushFinalBlock()
 
-            bytKey = objMemoryStream.ToArray
+            bytEncrypted = objMemoryStream.ToArray
             objMemoryStream.Close()
             objCryptoStream.Close()
 
@@ -54,12 +54,12 @@ Public Class Crypto
         End Try
 
         '** Return the encrypted value to the caller.
-        Return Convert.ToBase64String(bytKey)
+        Return Convert.ToBase64String(bytEncrypted)
 
     End Function
     Public Shared Function DecryptString128Bit(ByVal vstrStringToBeDecrypted As String, ByVal vstrDecryptionKey As String) As String
 
-        Dim bytKey() As Byte
+        Dim bytDecrypted() As Byte
         Dim bytIV() As Byte = {121, 241, 10, 1, 132, 74, 11, 39, 255, 91, 45, 78, 14, 211, 22, 62}
         Dim inputByteArray() As Byte
         Dim intLength As Integer
@@ -67,7 +67,6 @@ Public Class Crypto
         Dim objMemoryStream As System.IO.MemoryStream
         Dim objCryptoStream As CryptoStream
         Dim objRijndaelManaged As RijndaelManaged
-        Dim strReturnString As String = String.Empty
         '** Convert the encrypted text string to a byte array.
         inputByteArray = Convert.FromBase64String(vstrStringToBeDecrypted)
 
@@ -85,7 +84,7 @@ Public Class Crypto
             vstrDecryptionKey = vstrDecryptionKey & StrDup(intRemaining, "X")
         End If
 
-        ReDim bytKey(inputByteArray.Length)
+        ReDim bytDecrypted(inputByteArray.Length)
         objMemoryStream = New System.IO.MemoryStream(inputByteArray)
         Dim bytEncryptionKey() As Byte
         bytEncryptionKey = System.Text.Encoding.ASCII.GetBytes(vstrDecryptionKey.ToCharArray)
@@ -97,7 +96,7 @@ Public Class Crypto
             '** One Read may return part of the text, so read until the stream is done.
             intLength = 0
             Do
-                intRemaining = objCryptoStream.Read(bytKey, intLength, bytKey.Length - intLength)
+                intRemaining = objCryptoStream.Read(bytDecrypted, intLength, bytDecrypted.Length - intLength)
                 intLength += intRemaining
             Loop While intRemaining > 0
 
@@ -109,7 +108,7 @@ Public Class Crypto
             '** or a damaged text throws.
         End Try
         '** Return the decrypted bytes as a string.
-        Return StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytKey))
+        Return StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytDecrypted))
 
     End Function
     Public Shared Function StripNullCharacters(ByVal vstrStringWithNulls As String) As String

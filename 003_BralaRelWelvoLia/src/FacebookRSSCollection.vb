@@ -8,25 +8,19 @@ Public Class FacebookRSSCollection
     Public Shared Function Fetch(ByVal FeedLocation As String) As FacebookRSSCollection
 
         Dim CollectionToReturn As New FacebookRSSCollection
-        Dim URL As String = FeedLocation
-        Dim Yah2 As String = ""
-        Dim PageREQ As HttpWebRequest = HttpWebRequest.Create(URL)
+        Dim FeedText As String = ""
+        Dim PageREQ As HttpWebRequest = HttpWebRequest.Create(FeedLocation)
         PageREQ.UserAgent = "Mozilla/5.0 (Windows; U; Windows NT 5.1; en-US; rv:1.8.1.2) Gecko/20070219 Firefox/2.0.0.2"
         Dim PageRESP As System.Net.HttpWebResponse = PageREQ.GetResponse()
         Dim SR As System.IO.StreamReader = New System.IO.StreamReader(PageRESP.GetResponseStream)
         Try
-            Yah2 = SR.ReadToEnd
+            FeedText = SR.ReadToEnd
         Finally
             PageRESP.Close()
         End Try
         Dim xmldoc As New XmlDocument
         xmldoc.XmlResolver = Nothing
-        Try
-            xmldoc.LoadXml(Yah2)
-        Catch ex As Exception
-            Dim blah As String = ex.Message
-            Throw
-        End Try
+        xmldoc.LoadXml(FeedText)
         Dim Items As XmlNodeList = xmldoc.SelectNodes("rss/channel/item")
         Dim Guid As String = ""
         Dim Title As String = ""
@@ -64,13 +58,13 @@ Public Class FacebookRSSCollection
             Else
                 PubDate = ""
             End If
-            Dim ostatus As New FacebookRSS
-            ostatus.Guid = Guid
-            ostatus.Title = Title
-            ostatus.Link = Link
-            ostatus.Description = Description
-            ostatus.PubDate = PubDate
-            CollectionToReturn.Add(ostatus)
+            Dim rssItem As New FacebookRSS
+            rssItem.Guid = Guid
+            rssItem.Title = Title
+            rssItem.Link = Link
+            rssItem.Description = Description
+            rssItem.PubDate = PubDate
+            CollectionToReturn.Add(rssItem)
         Next
         Return CollectionToReturn
     End Function

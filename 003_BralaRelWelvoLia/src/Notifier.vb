@@ -4,7 +4,7 @@ Public Class Notifier
         Dim NotifyContent As String
         Dim NotifyImage As Drawing.Image
         Dim NotifyLinkText As String
-        Dim NotifiyLink As String
+        Dim NotifyLink As String
         Dim NotificationType As Facebook.NotificationTypes
         Dim TimeToWait As Integer
     End Structure

@@ -42,9 +42,9 @@ Public Class Settings
         Dim Result As String
         Dim File As New XmlDocument
         File.Load(My.Application.Info.DirectoryPath & "\BralaRel.dat")
-        Dim Settings As XmlNode = File.SelectSingleNode("Settings/" & SettingType.ToString())
-        If Settings IsNot Nothing Then
-            Result = Settings.InnerText
+        Dim Setting As XmlNode = File.SelectSingleNode("Settings/" & SettingType.ToString())
+        If Setting IsNot Nothing Then
+            Result = Setting.InnerText
         Else
             Result = ""
         End If
@@ -53,8 +53,8 @@ Public Class Settings
     Public Shared Sub UpdateSetting(ByVal SettingType As SettingTypes, ByVal Value As String)
         Dim File As New XmlDocument
         File.Load(My.Application.Info.DirectoryPath & "\BralaRel.dat")
-        Dim Settings As XmlNode = File.SelectSingleNode("Settings/" & SettingType.ToString())
-        Settings.InnerText = Value
+        Dim Setting As XmlNode = File.SelectSingleNode("Settings/" & SettingType.ToString())
+        Setting.InnerText = Value
         File.Save(My.Application.Info.DirectoryPath & "\BralaRel.dat")
     End Sub
 End Class

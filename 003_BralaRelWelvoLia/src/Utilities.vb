@@ -68,8 +68,7 @@ Public Class Utilities
         If Number = 1 Then
             Return ""
         Else
-            Dim TempString As String = "s"
-            Return TempString
+            Return "s"
         End If
     End Function
 End Class

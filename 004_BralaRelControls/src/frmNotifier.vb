@@ -32,7 +32,7 @@ Public Class frmNotifier
             Me.lblMessage.Text = value.NotifyContent
             Me.picPicture.Image = value.NotifyImage
             Me.lnkLink.Text = value.NotifyLinkText
-            Me.lnkLink.Tag = value.NotifiyLink
+            Me.lnkLink.Tag = value.NotifyLink
             ' Every possible handler is removed first so that a click runs only the action for the
             ' current item. Types not listed below leave the link with no action.
             RemoveHandler Me.lnkLink.LinkClicked, AddressOf GoToRequests
