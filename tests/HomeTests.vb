@@ -230,7 +230,7 @@ Public Class HomeTests
         Reset()
         Dim Main As frmMain = TrayTests.Start()
         Dim Options As ctlMainOptions = OpenOptions(Main)
-        Options.intMinutes.Text = "7"
+        Options.txtMinutes.Text = "7"
         Options.chkUnreadPokes.Checked = False
         Options.chkPlayDefaultSound.Checked = False
         Options.txtSoundPath.Text = "/tmp/bell.wav"
@@ -242,7 +242,7 @@ Public Class HomeTests
 
         Dim Again As ctlMainOptions = OpenOptions(Main)
         Assert.NotSame(Options, Again)
-        Assert.Equal("7", Again.intMinutes.Text)
+        Assert.Equal("7", Again.txtMinutes.Text)
         Assert.False(Again.chkUnreadPokes.Checked)
         Assert.True(Again.chkUnreadMail.Checked)
         Assert.False(Again.chkPlayDefaultSound.Checked)
@@ -264,7 +264,7 @@ Public Class HomeTests
         Reset()
         Dim Main As frmMain = TrayTests.Start()
         Dim Options As ctlMainOptions = OpenOptions(Main)
-        Options.intMinutes.Text = "9"
+        Options.txtMinutes.Text = "9"
         Options.chkAutoStart.Checked = True
         Dim Run As String = "/etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run"
         Directory.Move(Run, Run & "-aside")
@@ -285,9 +285,9 @@ Public Class HomeTests
         Dim Main As frmMain = TrayTests.Start()
         Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, "0")
         Dim Options As ctlMainOptions = OpenOptions(Main)
-        Assert.Equal("5", Options.intMinutes.Text)
+        Assert.Equal("5", Options.txtMinutes.Text)
         Assert.Equal("5", Setting(Settings.SettingTypes.NotificationTime))
-        Options.intMinutes.Text = "soon"
+        Options.txtMinutes.Text = "soon"
         Options.btnOk.PerformClick()
         Assert.Equal("5", Setting(Settings.SettingTypes.NotificationTime))
     End Sub

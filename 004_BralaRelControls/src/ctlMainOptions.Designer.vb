@@ -33,7 +33,7 @@ Partial Class ctlMainOptions
         Me.txtRssFeed = New System.Windows.Forms.TextBox()
         Me.chkUnreadShares = New System.Windows.Forms.CheckBox()
         Me.chkUnreadPokes = New System.Windows.Forms.CheckBox()
-        Me.intMinutes = New System.Windows.Forms.TextBox()
+        Me.txtMinutes = New System.Windows.Forms.TextBox()
         Me.chkGroupInvites = New System.Windows.Forms.CheckBox()
         Me.chkWallPosts = New System.Windows.Forms.CheckBox()
         Me.chkUnreadMail = New System.Windows.Forms.CheckBox()
@@ -106,7 +106,7 @@ Partial Class ctlMainOptions
         Me.TabPage1.Controls.Add(Me.txtRssFeed)
         Me.TabPage1.Controls.Add(Me.chkUnreadShares)
         Me.TabPage1.Controls.Add(Me.chkUnreadPokes)
-        Me.TabPage1.Controls.Add(Me.intMinutes)
+        Me.TabPage1.Controls.Add(Me.txtMinutes)
         Me.TabPage1.Controls.Add(Me.chkGroupInvites)
         Me.TabPage1.Controls.Add(Me.chkWallPosts)
         Me.TabPage1.Controls.Add(Me.chkUnreadMail)
@@ -191,12 +191,12 @@ Partial Class ctlMainOptions
         Me.chkUnreadPokes.Text = "Unread Pokes"
         Me.chkUnreadPokes.UseVisualStyleBackColor = True
         '
-        'intMinutes
+        'txtMinutes
         '
-        Me.intMinutes.Location = New System.Drawing.Point(80, 130)
-        Me.intMinutes.Name = "intMinutes"
-        Me.intMinutes.Size = New System.Drawing.Size(42, 20)
-        Me.intMinutes.TabIndex = 14
+        Me.txtMinutes.Location = New System.Drawing.Point(80, 130)
+        Me.txtMinutes.Name = "txtMinutes"
+        Me.txtMinutes.Size = New System.Drawing.Size(42, 20)
+        Me.txtMinutes.TabIndex = 14
         '
         'chkGroupInvites
         '
@@ -501,7 +501,7 @@ Partial Class ctlMainOptions
     Friend WithEvents chkGroupInvites As System.Windows.Forms.CheckBox
     Friend WithEvents chkUnreadPokes As System.Windows.Forms.CheckBox
     Friend WithEvents chkUnreadShares As System.Windows.Forms.CheckBox
-    Friend WithEvents intMinutes As System.Windows.Forms.TextBox
+    Friend WithEvents txtMinutes As System.Windows.Forms.TextBox
     Friend WithEvents btnOk As System.Windows.Forms.Button
     Friend WithEvents lblVersion As System.Windows.Forms.Label
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl

@@ -7,7 +7,7 @@ Imports Microsoft.Win32
 Public Class ctlMainOptions
     Public Event OptionsClosing()
 
-    Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ctlMainOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' A stored interval of zero or less is replaced with 5 before it is shown. This keeps the
         ' minutes box from loading a non-positive value.
@@ -29,22 +29,22 @@ Public Class ctlMainOptions
         ' designer default. That handler then sets the enabled state of the sound path controls.
         Me.chkPlayDefaultSound.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.PlayDefaultSound)))
         Me.chkDisableSounds.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.DisableSounds)))
-        Me.txtSoundPath.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.NotificationSound))
+        Me.txtSoundPath.Text = Settings.FetchSetting(Settings.SettingTypes.NotificationSound)
 
-        Me.intMinutes.Text = CInt(Settings.FetchSetting(Settings.SettingTypes.NotificationTime))
+        Me.txtMinutes.Text = CInt(Settings.FetchSetting(Settings.SettingTypes.NotificationTime))
 
         ' As with the sound boxes, this assignment can fire the handler that enables the Twitter
         ' group.
         Me.chkSyncTwitterStatusWithFacebook.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.SyncTwitterWithFacebook)))
         ' The stored credentials pass through Crypto with the same key used when saving below.
         ' Both sides must change together, or loading returns text that cannot be read back.
-        Me.txtTwitterPassword.Text = Crypto.DecryptString128Bit(CStr(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword)), "<ENCRYPTION_KEY>")
-        Me.txtTwitterUsername.Text = Crypto.DecryptString128Bit(CStr(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername)), "<ENCRYPTION_KEY>")
+        Me.txtTwitterPassword.Text = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterPassword), "<ENCRYPTION_KEY>")
+        Me.txtTwitterUsername.Text = Crypto.DecryptString128Bit(Settings.FetchSetting(Settings.SettingTypes.TwitterUsername), "<ENCRYPTION_KEY>")
 
         Me.chkAutoStart.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.AutoStartup)))
         Me.chkShowSummaryOnStartup.Checked = CBool((Settings.FetchSetting(Settings.SettingTypes.ShowSummaryOnStartup)))
 
-        Me.txtRssFeed.Text = CStr(Settings.FetchSetting(Settings.SettingTypes.RSSURL))
+        Me.txtRssFeed.Text = Settings.FetchSetting(Settings.SettingTypes.RSSURL)
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
@@ -54,11 +54,11 @@ Public Class ctlMainOptions
 
         ' IsNumeric also accepts decimals and negatives. For example, "0.4" is saved as typed,
         ' CInt rounds it to 0 on the next load, and the check above then resets it to 5.
-        If Not IsNumeric(Me.intMinutes.Text) Then
-            Me.intMinutes.Text = 5
+        If Not IsNumeric(Me.txtMinutes.Text) Then
+            Me.txtMinutes.Text = 5
         End If
 
-        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, CStr(Me.intMinutes.Text))
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, Me.txtMinutes.Text)
         ' The registry entry is updated from the checkbox before AutoStartup is saved further
         ' down.
         Call Me.CheckAutoStart()
@@ -73,13 +73,13 @@ Public Class ctlMainOptions
 
         Call Settings.UpdateSetting(Settings.SettingTypes.PlayDefaultSound, Me.chkPlayDefaultSound.Checked.ToString)
         Call Settings.UpdateSetting(Settings.SettingTypes.DisableSounds, Me.chkDisableSounds.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationSound, Me.txtSoundPath.Text.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, Me.intMinutes.Text)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationSound, Me.txtSoundPath.Text)
+        Call Settings.UpdateSetting(Settings.SettingTypes.NotificationTime, Me.txtMinutes.Text)
 
 
         Call Settings.UpdateSetting(Settings.SettingTypes.SyncTwitterWithFacebook, Me.chkSyncTwitterStatusWithFacebook.Checked.ToString)
-        Call Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit(Me.txtTwitterPassword.Text.ToString, "<ENCRYPTION_KEY>"))
-        Call Settings.UpdateSetting(Settings.SettingTypes.TwitterUsername, Crypto.EncryptString128Bit(Me.txtTwitterUsername.Text.ToString, "<ENCRYPTION_KEY>"))
+        Call Settings.UpdateSetting(Settings.SettingTypes.TwitterPassword, Crypto.EncryptString128Bit(Me.txtTwitterPassword.Text, "<ENCRYPTION_KEY>"))
+        Call Settings.UpdateSetting(Settings.SettingTypes.TwitterUsername, Crypto.EncryptString128Bit(Me.txtTwitterUsername.Text, "<ENCRYPTION_KEY>"))
 
         Call Settings.UpdateSetting(Settings.SettingTypes.AutoStartup, Me.chkAutoStart.Checked.ToString)
         Call Settings.UpdateSetting(Settings.SettingTypes.ShowSummaryOnStartup, Me.chkShowSummaryOnStartup.Checked.ToString)
@@ -166,7 +166,7 @@ Public Class ctlMainOptions
         rkApp.Close()
     End Sub
 
-    Private Sub chkDisplayTwitterStatus_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSyncTwitterStatusWithFacebook.CheckedChanged
+    Private Sub chkSyncTwitterStatusWithFacebook_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSyncTwitterStatusWithFacebook.CheckedChanged
         Me.grpTwitter.Enabled = Me.chkSyncTwitterStatusWithFacebook.Checked
     End Sub
 
