@@ -34,14 +34,14 @@ Public Class frmHome
     ''' Holds ctlMainPhotos.AlbumStruct entries (id and name) mirroring _Albums. It is rebuilt on
     ''' every album fetch and handed to the upload control.
     ''' </summary>
-    Private _FriendAlbums As ArrayList
+    Private _AlbumArray As ArrayList
     Private _Albums As Collection(Of Album)
     ''' <summary>
     ''' Target album for uploads. It is written on the UI thread and read by the upload worker when
     ''' it starts sending files.
     ''' </summary>
     Private _AlbumID As String
-    Private _AlbumForm As ctlMainUploadPhotos
+    Private _UploadControl As ctlMainUploadPhotos
     Private _LastUserIDPhotos As String
     Private _LastUserNamePhotos As String
     Private _User As Facebook.Entity.User
@@ -169,11 +169,11 @@ Public Class frmHome
     ''' tray menu can switch it while the uploader is open).
     ''' </summary>
     Private Sub _PhotoUploaderForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles _PhotoUploaderForm.FormClosed
-        _AlbumForm.btnOk.Enabled = True
+        _UploadControl.btnOk.Enabled = True
     End Sub
 
     Private Sub _PhotoUploaderForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles _PhotoUploaderForm.FormClosing
-        _AlbumForm.btnOk.Enabled = True
+        _UploadControl.btnOk.Enabled = True
     End Sub
 
     ''' <summary>
@@ -351,7 +351,7 @@ Public Class frmHome
 
     ''' <summary>
     ''' AlbumID is compared as a number, so it must be numeric text, and "0" asks for a new album.
-    ''' Creating one needs _Albums, _FriendAlbums and _AlbumForm from an earlier album fetch. If
+    ''' Creating one needs _Albums, _AlbumArray and _UploadControl from an earlier album fetch. If
     ''' creation fails, the method returns without opening the uploader.
     ''' </summary>
     Public Sub UploadPhotos(ByVal AlbumID As String, ByVal AlbumName As String, ByVal AlbumLocation As String, ByVal AlbumDescription As String)
@@ -360,12 +360,12 @@ Public Class frmHome
             Try
                 Dim Album As Album = _FacebookService.CreateAlbum(AlbumName, AlbumLocation, AlbumDescription)
                 _Albums.Add(Album)
-                Dim NewFriendAlbums As ctlMainPhotos.AlbumStruct
-                NewFriendAlbums = New ctlMainPhotos.AlbumStruct
-                NewFriendAlbums.AlbumID = Album.AlbumId
-                NewFriendAlbums.AlbumName = Album.Name
-                _FriendAlbums.Add(NewFriendAlbums)
-                _AlbumForm.UpdateAlbumList(Album.AlbumId, _FriendAlbums)
+                Dim NewAlbum As ctlMainPhotos.AlbumStruct
+                NewAlbum = New ctlMainPhotos.AlbumStruct
+                NewAlbum.AlbumID = Album.AlbumId
+                NewAlbum.AlbumName = Album.Name
+                _AlbumArray.Add(NewAlbum)
+                _UploadControl.UpdateAlbumList(Album.AlbumId, _AlbumArray)
                 _AlbumID = Album.AlbumId
                 lblLastChecked.Text = "Album Created Successfully"
             Catch ex As Exception
@@ -392,7 +392,7 @@ Public Class frmHome
         Files(0) = File
         lblLastChecked.Text = "Uploading Photos..."
         bgwUploadPhotos.RunWorkerAsync(Files)
-        _AlbumForm.btnOk.Enabled = False
+        _UploadControl.btnOk.Enabled = False
     End Sub
 
     Public Sub UploadPhotos(ByVal Files() As String)
@@ -438,11 +438,11 @@ Public Class frmHome
     Private Sub bgwUploadPhotos_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUploadPhotos.RunWorkerCompleted
         If Not e.Error Is Nothing Then
             lblLastChecked.Text = "Unable to Upload Photos. Please try again."
-            _AlbumForm.btnOk.Enabled = True
+            _UploadControl.btnOk.Enabled = True
             Me.Cursor = Cursors.Default
         Else
             lblLastChecked.Text = "Uploading Photos Completed"
-            _AlbumForm.btnOk.Enabled = True
+            _UploadControl.btnOk.Enabled = True
             Me.Cursor = Cursors.Default
         End If
     End Sub
@@ -480,20 +480,20 @@ Public Class frmHome
         Else
             lblLastChecked.Text = "Fetching Albums Completed"
             Me.Cursor = Cursors.Default
-            _FriendAlbums = New ArrayList
-            Dim NewFriendAlbums As ctlMainPhotos.AlbumStruct
+            _AlbumArray = New ArrayList
+            Dim NewAlbum As ctlMainPhotos.AlbumStruct
             For Each Album As Album In _Albums
-                NewFriendAlbums = New ctlMainPhotos.AlbumStruct
-                NewFriendAlbums.AlbumID = Album.AlbumId
-                NewFriendAlbums.AlbumName = Album.Name
-                _FriendAlbums.Add(NewFriendAlbums)
+                NewAlbum = New ctlMainPhotos.AlbumStruct
+                NewAlbum.AlbumID = Album.AlbumId
+                NewAlbum.AlbumName = Album.Name
+                _AlbumArray.Add(NewAlbum)
             Next
 
-            _AlbumForm = New ctlMainUploadPhotos(_FriendAlbums)
-            _AlbumForm.Dock = DockStyle.Fill
+            _UploadControl = New ctlMainUploadPhotos(_AlbumArray)
+            _UploadControl.Dock = DockStyle.Fill
             Panel1.Controls.Clear()
             CancelFriendFetch()
-            Panel1.Controls.Add(_AlbumForm)
+            Panel1.Controls.Add(_UploadControl)
         End If
     End Sub
 
