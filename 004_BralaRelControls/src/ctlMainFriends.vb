@@ -25,7 +25,7 @@ Public Class ctlMainFriends
 
     End Sub
 
-    Private Sub frmFriends_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ctlMainFriends_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Fetches only once; later loads reuse the friends already loaded.
         If Me._Friends Is Nothing Then
             Me.GetFriends()
@@ -58,7 +58,7 @@ Public Class ctlMainFriends
             If TypeOf Me.Panel1.Controls(i) Is ctlFriends Then Me.Panel1.Controls(i).Dispose()
         Next
         Me.Panel1.Controls.Clear()
-        Dim FriendCount As Integer = 10, Pos As Integer = 0
+        Dim YPosition As Integer = 10, Pos As Integer = 0
 
         Dim [Friend] As User
         For Each [Friend] In Me._Friends
@@ -88,9 +88,9 @@ Public Class ctlMainFriends
                     With ctl
                         ' Rows are stacked 50 pixels apart from y = 10, so the third row sits at
                         ' 110.
-                        .Location = New Point(10, FriendCount)
+                        .Location = New Point(10, YPosition)
                     End With
-                    FriendCount += 50
+                    YPosition += 50
                     Me.Panel1.Controls.Add(ctl)
                 Next
             End If

@@ -148,12 +148,10 @@ Public Class ctlMainRss
         Dim blnFound As Boolean = False
         Dim RemovedLocation As Drawing.Point
         Dim RemovedControlHeight As Integer = 0
-        Dim NotificationType As WelvoLia.FaceBook.NotificationTypes
 
         For Each ctl In Panel1.Controls
 
             If ctl.StringGuid = StringGuid Then
-                NotificationType = ctl.ControlType
                 RemovedLocation = ctl.ControlLocation
                 blnFound = True
                 ' Must equal the YPosition step used when items are added.
@@ -213,7 +211,7 @@ Public Class ctlMainRss
     End Function
 
 
-    Private Sub GetFeedNotifications_Async(ByVal worder As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub GetFeedNotifications_Async(ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
         'Fetch the latest updates from facebook
         e.Result = GetNewsFeeds()
 
@@ -272,18 +270,18 @@ Public Class ctlMainRss
             End If
 
             'Remove the "no RSS found control"
-            Dim RemoveNonExisttingControl As Boolean = False
+            Dim RemoveNotDefinedControl As Boolean = False
 
             For Each ctl As Control In Panel1.Controls
 
                 ' Matched by full type name, so renaming or moving that class breaks the check.
                 If ctl.GetType().ToString = "BralaRel.Controls.ctlRssNotDefined" Then
-                    RemoveNonExisttingControl = True
+                    RemoveNotDefinedControl = True
                 End If
 
             Next
 
-            If RemoveNonExisttingControl = True Then
+            If RemoveNotDefinedControl = True Then
                 Panel1.Controls.Clear()
             End If
 

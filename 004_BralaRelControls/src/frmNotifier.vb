@@ -263,10 +263,7 @@ Private Sub frmNotifier_VisibleChanged(ByVal sender As Object, ByVal e As System
         tmrAnimate.Stop()
     End Sub
 
-    ''' <summary>
-    ''' This handles picClose, not PictureBox1.
-    ''' </summary>
-    Private Sub PictureBox1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseHover
+    Private Sub picClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles picClose.MouseHover
         tmrAnimate.Stop()
     End Sub
 

@@ -51,7 +51,7 @@ Public Class frmPhotoUploader
         End If
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub frmPhotoUploader_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         SetColumnText()
     End Sub
 
