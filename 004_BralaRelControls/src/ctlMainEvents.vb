@@ -28,7 +28,6 @@ Public Class ctlMainEvents
     ''' </summary>
     Private Sub fbEventList_EventSelected(ByVal sender As Object, ByVal e As Facebook.Controls.EventSelectedEventArgs) Handles fbEventList.EventSelected
         Dim iEvent As FacebookEvent = e.FacebookEvent
-        Dim Description As String = iEvent.Description
 
         Dim frm As New frmPopup
         frm.picEvent.Image = iEvent.Picture

@@ -235,7 +235,6 @@ Public Class ctlMainPhotos
                 ' Each photo control sits 115 pixels below the last, so the first three are at y =
                 ' 10, 125 and 240.
                 Dim y As Integer = 10
-                Dim dobj As Integer = 0
                 For Each fbPhoto As Photo In _Photos
                     If _FormClosed Then
                         Exit Sub

@@ -325,7 +325,6 @@ Public Class ctlMyProfile
         _MyTwitterStatus = result.Status
         lblTwitterLastUpdated.Text = "Updated: " & result.Created
         flpTwitterLastUpdated.Visible = True
-        _MyTwitterStatus = result.Status
         Me.Cursor = Cursors.Default
 
 

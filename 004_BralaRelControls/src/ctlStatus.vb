@@ -86,9 +86,9 @@ Public Class ctlStatus
         ' Enter submits the text as typed, even when empty; Escape raises the same CancelClicked
         ' as the link, so handlers cannot tell them apart.
         Select Case e.KeyChar
-            Case Chr(13)
+            Case Chr(Keys.Enter)
                 RaiseEvent StatusUpdated(txtStatus.Text)
-            Case Chr(27)
+            Case Chr(Keys.Escape)
                 RaiseEvent CancelClicked()
         End Select
 

@@ -73,7 +73,6 @@ Public Class frmStatus
                 Me.lblStatus.Text = Me.txtStatus.Text
                 Me.flpLastUpdated.Visible = True
                 Me.Panel1.Visible = False
-                Me.lblStatus.Text = Me.txtStatus.Text
                 Me.txtStatus.Enabled = False
                 ' Pending messages, including paints and other events, are handled here before the
                 ' flags are set.
@@ -95,8 +94,7 @@ Public Class frmStatus
                     ClearStatus()
                 End If
 
-            Case Chr(27)
-                'ESCAPE
+            Case Chr(Keys.Escape)
                 CancelEdit()
         End Select
     End Sub
