@@ -47,7 +47,7 @@ Public Class ctlEventNotification
     End Property
 
     ''' <summary>
-    ''' The type is always EventNotification, and setting it throws.
+    ''' The type is always EventInvite, and setting it throws.
     ''' </summary>
     Public Property ControlType() As BralaRel.WelvoLia.FaceBook.NotificationTypes Implements ISummaryControl.ControlType
         Get

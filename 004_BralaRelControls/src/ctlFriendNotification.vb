@@ -42,7 +42,7 @@ Public Class ctlFriendNotification
     Private _ControlID As Guid
 
     ''' <summary>
-    ''' The type is always FriendRequest, and setting it throws.
+    ''' The type is always FriendInvite, and setting it throws.
     ''' </summary>
     Public Property ControlType() As BralaRel.WelvoLia.FaceBook.NotificationTypes Implements ISummaryControl.ControlType
         Get

@@ -22,7 +22,7 @@ Public Class ctlGroupNotification
             Return NotificationTypes.GroupInvite
         End Get
         Set(ByVal value As NotificationTypes)
-            ' The type is always GroupInvitation, so any attempt to set it throws.
+            ' The type is always GroupInvite, so any attempt to set it throws.
             Throw New System.Exception("Cannot set the Type of this Control")
         End Set
     End Property

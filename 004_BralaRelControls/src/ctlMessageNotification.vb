@@ -22,7 +22,7 @@ Public Class ctlMessageNotification
             Return NotificationTypes.UnreadMessage
         End Get
         Set(ByVal value As NotificationTypes)
-            ' The type is always Message, so any attempt to set it throws.
+            ' The type is always UnreadMessage, so any attempt to set it throws.
             Throw New System.Exception("Cannot set the Type of this Control")
         End Set
     End Property
