@@ -74,11 +74,10 @@ Public Class Twitter
 
     Private Sub UpdateStatus_Async(ByVal worker As System.ComponentModel.BackgroundWorker, _
             ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim Result As String
         Dim twitterObj As New TwitterAPI
         
         Try
-            Result = twitterObj.Update(_Username, _Password, _NewStatus, TwitterAPI.OutputFormatType.XML)
+            twitterObj.Update(_Username, _Password, _NewStatus, TwitterAPI.OutputFormatType.XML)
             _TwitterInfo = GetTwitterStatus()
         Catch ex As Exception
             _TwitterInfo = New TwitterInfoStruct
