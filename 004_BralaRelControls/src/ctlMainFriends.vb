@@ -48,7 +48,7 @@ Public Class ctlMainFriends
     Private Sub FilterFriends(ByVal EnteredLetters As String)
 
         Me.Cursor = Cursors.WaitCursor
-        Dim _ctlArray() As ctlFriends
+        Dim ctlArray() As ctlFriends
         _FilterPass += 1
         Dim Pass As Integer = _FilterPass
 
@@ -68,8 +68,8 @@ Public Class ctlMainFriends
                 Dim ctl As New ctlFriends([Friend])
                 ' The array grows by one per match and stays Nothing when nothing matches, which
                 ' the check below relies on.
-                ReDim Preserve _ctlArray(Pos)
-                _ctlArray(Pos) = ctl
+                ReDim Preserve ctlArray(Pos)
+                ctlArray(Pos) = ctl
                 Pos += 1
                 ' Lets pending messages, including keystrokes, run between each new row.
                 Application.DoEvents()
@@ -79,12 +79,12 @@ Public Class ctlMainFriends
         If Pass <> _FilterPass Then Exit Sub
 
         Try
-            If _ctlArray IsNot Nothing AndAlso _ctlArray.Length > 0 Then
+            If ctlArray IsNot Nothing AndAlso ctlArray.Length > 0 Then
 
                 ' The order comes from how ctlFriends compares itself.
-                Array.Sort(_ctlArray)
+                Array.Sort(ctlArray)
 
-                For Each ctl As ctlFriends In _ctlArray
+                For Each ctl As ctlFriends In ctlArray
                     With ctl
                         ' Rows are stacked 50 pixels apart from y = 10, so the third row sits at
                         ' 110.

@@ -178,12 +178,12 @@ Public Class ctlMainPhotos
                 If _FormClosed Then
                     Exit Sub
                 End If
-                Dim _Album As New AlbumStruct
-                _Album.AlbumID = fbAlbum.AlbumId
-                _Album.AlbumName = fbAlbum.Name
+                Dim AlbumItem As New AlbumStruct
+                AlbumItem.AlbumID = fbAlbum.AlbumId
+                AlbumItem.AlbumName = fbAlbum.Name
 
 
-                _FriendAlbums.Add(_Album)
+                _FriendAlbums.Add(AlbumItem)
             Next
 
             Try
@@ -230,7 +230,7 @@ Public Class ctlMainPhotos
             DirectCast(Me.ParentForm, frmExtras).StatusMessage = "Unable to fetch Photos."
         Else
             Try
-                Dim _ctrl As ctlPhotos
+                Dim PhotoControl As ctlPhotos
                 picLoader.Visible = True
                 ' Each photo control sits 115 pixels below the last, so the first three are at y =
                 ' 10, 125 and 240.
@@ -239,12 +239,12 @@ Public Class ctlMainPhotos
                     If _FormClosed Then
                         Exit Sub
                     End If
-                    _ctrl = New ctlPhotos(fbPhoto, Nothing)
-                    _ctrl.Location = New Point(10, y)
+                    PhotoControl = New ctlPhotos(fbPhoto, Nothing)
+                    PhotoControl.Location = New Point(10, y)
                     ' Pumps messages while controls are added; the album list stays disabled
                     ' meanwhile.
                     System.Windows.Forms.Application.DoEvents()
-                    Panel1.Controls.Add(_ctrl)
+                    Panel1.Controls.Add(PhotoControl)
                     y = y + 115
                 Next
                 DirectCast(Me.ParentForm, frmExtras).StatusMessage = "Fetching Photos Completed"
@@ -268,17 +268,17 @@ Public Class ctlMainPhotos
             ' the user has clicked the cancel button
             e.Cancel = True
         Else
-            Dim _Photo As FileInfo
+            Dim PhotoFile As FileInfo
             ' The file paths come from the argument given to RunWorkerAsync in UploadPhotos.
-            Dim _Files As String() = e.Argument
+            Dim FilePaths As String() = e.Argument
 
-            For Each _File In _Files
+            For Each FilePath In FilePaths
 
-                _Photo = New FileInfo(_File)
+                PhotoFile = New FileInfo(FilePath)
 
                 ' Each file goes to the album selected when the loop runs, one at a time. A
                 ' failure stops the remaining files and shows up as e.Error.
-                _FacebookService.UploadPhoto(_AlbumID, _Photo)
+                _FacebookService.UploadPhoto(_AlbumID, PhotoFile)
             Next
         End If
 
