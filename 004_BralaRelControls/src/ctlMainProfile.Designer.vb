@@ -69,7 +69,7 @@ Partial Class ctlMainProfile
         Me.BackColor = System.Drawing.Color.White
         Me.Controls.Add(Me.fbProfile)
         Me.Controls.Add(Me.Panel3)
-        Me.Name = "ctlMainEvents"
+        Me.Name = "ctlMainProfile"
         Me.Size = New System.Drawing.Size(350, 271)
         Me.Panel3.ResumeLayout(False)
         Me.Panel3.PerformLayout()

@@ -1,5 +1,4 @@
 Imports Facebook.Controls
-Imports BralaRel.ExplorerControls
 Imports BralaRel.WelvoLia
 
 ''' <summary>

@@ -1,5 +1,4 @@
 Imports BralaRel
-Imports BralaRel.ExplorerControls
 Imports BralaRel.WelvoLia.FaceBook
 
 Public Class ctlWallPost
